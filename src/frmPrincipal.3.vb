@@ -479,7 +479,7 @@ Partial Public Class frmPrincipal
 
     End Sub
 
-    Private Sub frmPrincipal_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub frmPrincipal_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' Enter is consumed and replaced with Tab, so it moves to the next field.
         If e.KeyChar = Convert.ToChar(Keys.Enter) Then
             e.Handled = True

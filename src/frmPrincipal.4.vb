@@ -8,12 +8,17 @@ Partial Public Class frmPrincipal
 #Region "Declaração de variaveis globais do Formulário "
 
     Const sucesso As Integer = 0
-    Private queryPratoOcasiao As cBancoDados.TQuery
-    Private queryPratoOcasiao2 As cBancoDados.TQuery
-    Private queryPratoOcasiao3 As cBancoDados.TQuery
+    Private queryPratoOcasiao As New cBancoDados.TQuery
+    Private queryPratoOcasiao2 As New cBancoDados.TQuery
+    Private queryPratoOcasiao3 As New cBancoDados.TQuery
+    Private pQueryInsert As New cBancoDados.TQuery
+    Private pQueryDelete As New cBancoDados.TQuery
     Private codAlimento As String
-    Private naoselecao As Boolean
+    Private naoselecao As Boolean = True
     Private ContaApertarEnter As Integer
+    Private RecordatorioLiberado As Boolean
+    Private RecordatorioAbandonado As Boolean
+    Private Linha As Integer
 
 #End Region
 
@@ -553,7 +558,7 @@ Partial Public Class frmPrincipal
         sqlTurma()
     End Sub
 
-    Private Sub Button8_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button8_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         Main.Forms.AbreFormModal("frmTurma")
         sqlTurma()
     End Sub

@@ -6,9 +6,9 @@ Partial Public Class frmPrincipal
     ''' <summary>
     ''' Each combo has its own query object, so refilling one does not disturb another's result set.
     ''' </summary>
-    Private queryPratoUnidade As cBancoDados.TQuery
-    Private queryPratoOcasiao4 As cBancoDados.TQuery
-    Private queryPratoOcasiao5 As cBancoDados.TQuery
+    Private queryPratoUnidade As New cBancoDados.TQuery
+    Private queryPratoOcasiao4 As New cBancoDados.TQuery
+    Private queryPratoOcasiao5 As New cBancoDados.TQuery
     ''' <summary>
     ''' One-shot flag read and cleared by cmbUnidade_SelectedIndexChanged.
     ''' </summary>

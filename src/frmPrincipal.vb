@@ -38,11 +38,12 @@ Partial Public Class frmPrincipal
 
 #Region "FUNÇÕES E SUBS GERADOR SQL"
 
-    Private queryMunic As cBancoDados.TQuery
-    Private queryUF As cBancoDados.TQuery
-    Private queryEscola As cBancoDados.TQuery
-    Private queryAluno As cBancoDados.TQuery
-    Private queryTurma As cBancoDados.TQuery
+    Private queryMunic As New cBancoDados.TQuery
+    Private queryUF As New cBancoDados.TQuery
+    Private queryEscola As New cBancoDados.TQuery
+    Private queryAluno As New cBancoDados.TQuery
+    Private queryTurma As New cBancoDados.TQuery
+    Private querypreparacao As New cBancoDados.TQuery
 
     Private Sub sqlTurma()
         Try
@@ -180,7 +181,7 @@ Partial Public Class frmPrincipal
 
     Private ds As Data.DataSet
 
-    Private Sub frmPrincipal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmPrincipal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             CarregaSQLS()
             ds = New DataSet

@@ -1,0 +1,3 @@
+Module mVariavel
+    Public nEscola As String = ""
+End Module
