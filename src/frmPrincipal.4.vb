@@ -269,6 +269,7 @@ Partial Public Class frmPrincipal
 
             ' WriteSchema stores the column types with the data, so the file can be read back with
             ' XmlReadMode.ReadSchema as Transmitir_Data_Set does.
+            IO.Directory.CreateDirectory(mXML.appPathCompleto)
             ds.WriteXml(mXML.appPathCompleto & "dsRecordatorio.XML", XmlWriteMode.WriteSchema)
             ProgressBar1.Value = 6
 
