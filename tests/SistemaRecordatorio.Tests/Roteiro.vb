@@ -14,8 +14,8 @@ Public Class Roteiro
     ''' <summary>The answer to every Yes/No box.</summary>
     Public Confirmar As Boolean = True
     Private ReadOnly fPassos As New Queue(Of Action(Of Form))
-    Private fEmCurso As Boolean
-    Private fTopoDoPasso As Form
+    ''' <summary>The windows on which a step is still running (maybe behind a modal window it opened).</summary>
+    Private ReadOnly fEmCurso As New List(Of Form)
     Private fErro As Exception
 
     Private Shared ReadOnly fFila As New BlockingCollection(Of Action)
@@ -117,19 +117,47 @@ Public Class Roteiro
             topoAtual.Close()
             Exit Sub
         End If
-        If fEmCurso AndAlso topoAtual Is fTopoDoPasso Then Exit Sub
-        If fPassos.Count = 0 Then Exit Sub
+        If fEmCurso.Contains(topoAtual) OrElse fPassos.Count = 0 Then Exit Sub
         Dim acao As Action(Of Form) = fPassos.Dequeue()
-        fEmCurso = True
-        fTopoDoPasso = topoAtual
+        fEmCurso.Add(topoAtual)
         topoAtual.BeginInvoke(New Action(Sub()
                                              Try
                                                  acao(topoAtual)
                                              Catch ex As Exception
                                                  If fErro Is Nothing Then fErro = ex
                                              Finally
-                                                 fEmCurso = False
+                                                 fEmCurso.Remove(topoAtual)
                                              End Try
                                          End Sub))
+    End Sub
+    ''' <summary>Raises a control's protected On... event method, as the control itself would.</summary>
+    Public Shared Sub Dispara(ByVal controle As Control, ByVal metodo As String, ByVal args As EventArgs)
+        controle.GetType().GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(controle, {args})
+    End Sub
+
+    ''' <summary>Runs a statement whose values are @p0, @p1, ...</summary>
+    Public Shared Sub Executa(ByVal sql As String, ParamArray valores() As Object)
+        Dim q As New cBancoDados.TQuery
+        q.SQL_Add(sql)
+        For i As Integer = 0 To valores.Length - 1
+            q.Parameter_Add("@p" & i, valores(i))
+        Next
+        q.ExecSQL()
+    End Sub
+
+    ''' <summary>A recorded food of a pupil, with every question answered "sim" and frequency 1.</summary>
+    Public Shared Sub Registra(ByVal aluno As Integer, ByVal alimento As Integer, ByVal hora As Integer, ByVal preparacao As Integer, ByVal unidade As Integer)
+        Dim id As Integer = New cBancoDados.TFuncoes().GeraId("T_ALIMENTACAO", "ID", "")
+        Executa("INSERT INTO T_ALIMENTACAO (ID, ENTREVISTADO_ID, HORA, QUANTIDADE, DATA, LOCAL_ID, OCASIAO_ID, PREPARACAO_ID, TIPO_UNIDADE_ID, ALIMENTO_ID, " &
+                "UTILIZA_FREQUENTEMENTE, HABITO, UTILIZOU_1, UTILIZOU_2, UTILIZOU_3, UTILIZOU_4, UTILIZOU_5, UTILIZOU_6, UTILIZOU_7, UTILIZOU_8, FAZ_DIETA, " &
+                "DIETA_PARA_1, DIETA_PARA_2, DIETA_PARA_3, DIETA_PARA_4, DIETA_PARA_5, DIETA_PARA_6) VALUES (@p0, @p1, @p2, '1', '15/12/2026', 2, 1, @p3, @p4, @p5, " &
+                "1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1)", id, aluno, hora, preparacao, unidade, alimento)
+    End Sub
+
+    ''' <summary>Answers the five questions of tab 1: frequency 1, every item "sim", diet "não".</summary>
+    Public Shared Sub Responde(ByVal f As frmPrincipal)
+        For Each rb As RadioButton In {f.rb0, f.rb0_2, f.rb0_3_G1, f.rb0_3_G2, f.rb0_3_G3, f.rb0_3_G4, f.rb0_3_G5, f.rb0_3_G6, f.rb0_3_G7, f.rb0_3_G8, f.rb1_4}
+            rb.Checked = True
+        Next
     End Sub
 End Class
