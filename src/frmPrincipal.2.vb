@@ -286,20 +286,6 @@ Partial Public Class frmPrincipal
             If TabControl1.SelectedIndex < 5 Then
                 TabControl1.SelectedIndex = TabControl1.SelectedIndex + 1
             End If
-            Dim Q As Integer
-            For Q = 0 To Me.Controls.Count - 1
-                If (TypeOf Me.Controls(Q) Is System.Windows.Forms.Button) Then
-                    If CType(Me.Controls(Q), System.Windows.Forms.Button).Tag <> "" Then
-                        If CType(Me.Controls(Q), System.Windows.Forms.Button).Tag = TabControl1.SelectedIndex Then
-                            CType(Me.Controls(Q), System.Windows.Forms.Button).Visible = True
-                        Else
-                            CType(Me.Controls(Q), System.Windows.Forms.Button).Visible = False
-
-                        End If
-                    End If
-                End If
-            Next
-
             ' The student list is reloaded each time tab 1 is entered.
             If TabControl1.SelectedIndex = 1 Then
                 sqlAluno()
@@ -330,6 +316,20 @@ Partial Public Class frmPrincipal
                 End If
 
             End If
+
+            Dim Q As Integer
+            For Q = 0 To Me.Controls.Count - 1
+                If (TypeOf Me.Controls(Q) Is System.Windows.Forms.Button) Then
+                    If CType(Me.Controls(Q), System.Windows.Forms.Button).Tag <> "" Then
+                        If CType(Me.Controls(Q), System.Windows.Forms.Button).Tag = TabControl1.SelectedIndex Then
+                            CType(Me.Controls(Q), System.Windows.Forms.Button).Visible = True
+                        Else
+                            CType(Me.Controls(Q), System.Windows.Forms.Button).Visible = False
+
+                        End If
+                    End If
+                End If
+            Next
 
             btnAnterior.Visible = True
             ' The forward button is hidden only on the last tab (5).

@@ -213,7 +213,7 @@ Partial Public Class frmPrincipal
     ''' Closes a collection. It backs up, then inside one transaction exports new foods (CODALIMENTO
     ''' = 1), all consumption rows, and the preparation and unit links of new foods to one XML file,
     ''' then empties T_ALIMENTACAO. It returns True only when the commit is reached. Any exception
-    ''' shows a message and the function ends with the default False.
+    ''' rolls back, shows a message and the function ends with the default False.
     ''' </summary>
     Public Function gera() As Boolean
         Try
@@ -247,6 +247,7 @@ Partial Public Class frmPrincipal
             ProgressBar1.Value = 1
             Me.LblStatus.Refresh()
 
+            ds = New DataSet
             ' CODALIMENTO = 1 marks a new food. The CSV export turns the same value into 'S' in
             ' its "novo" column.
             geraDataset("SELECT * FROM T_ALIMENTO WHERE CODALIMENTO = 1 ", "T_ALIMENTO")
@@ -291,6 +292,7 @@ Partial Public Class frmPrincipal
             Return True
 
         Catch ex As Exception
+            cBancoDados.TDatabase.Rollback()
             Main.Msg.msgErro("Erro: gera!")
         End Try
     End Function

@@ -86,6 +86,7 @@ Public Class PrincipalTests
                     p.btnProximo.PerformClick()
                     p.btnProximo.PerformClick()
                     Assert.Equal(1, p.TabControl1.SelectedIndex)
+                    Assert.Equal({"Button2", "btnAnterior", "btnProximo"}, Visiveis(p))
                     Roteiro.Responde(p)
                     p.rb1_4.Checked = False
                     p.rb0_4.Checked = False
