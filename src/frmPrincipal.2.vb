@@ -582,6 +582,7 @@ Partial Public Class frmPrincipal
                 cBancoDados.TDatabase.StartTransacton()
                 pQueryInsert.ExecSQL()
                 cBancoDados.TDatabase.Commit()
+                RecordatorioAbandonado = False
                 PreencheGridAlimentosAdicionados()
                 txtAlimentacao.Text = ""
                 LocalizarNaGrid(DataGridViewAlimentosAdicionados, DataGridViewAlimentosAdicionados.RowCount - 1)

@@ -201,7 +201,7 @@ Partial Public Class frmPrincipal
     End Sub
 
     ''' <summary>
-    ''' Prepares the delete of the T_ALIMENTACAO row whose ID is in codAlimento. The caller executes
+    ''' Prepares the delete of the T_ALIMENTACAO row whose ID is in mFiltro.codAlimentacao. The caller executes
     ''' the query inside its own transaction.
     ''' </summary>
     Public Sub DoDeleteAlimentoAdicionado()
@@ -210,7 +210,7 @@ Partial Public Class frmPrincipal
                 .SQL_Clear()
                 .SQL_Add(" DELETE FROM T_ALIMENTACAO WHERE ID = @ID ")
                 .Parameters_Clear()
-                .Parameter_Add("@ID", codAlimento)
+                .Parameter_Add("@ID", mFiltro.codAlimentacao)
             End With
         Catch ex As Exception
             Msg.msgErro("Erro: Delete!")
@@ -236,9 +236,9 @@ Partial Public Class frmPrincipal
             End If
         ElseIf e.RowIndex > -1 And e.ColumnIndex = 0 Then
             If DataGridViewAlimentosAdicionados.CurrentRow.Index > -1 Then
-                ' codAlimento now holds the T_ALIMENTACAO row ID from column 2. DoInsertAlimento
-                ' reads the same field as the food ID.
-                codAlimento = DataGridViewAlimentosAdicionados.CurrentRow.Cells(2).Value
+                ' mFiltro.codAlimentacao now holds the T_ALIMENTACAO row ID from column 2; the chosen
+                ' food in codAlimento stays as it was.
+                mFiltro.codAlimentacao = DataGridViewAlimentosAdicionados.CurrentRow.Cells(2).Value
             End If
 
             Try
@@ -284,7 +284,7 @@ Partial Public Class frmPrincipal
                 End If
             ElseIf e.RowIndex > -1 And e.ColumnIndex = 0 Then
                 If DataGridViewAlimentosRel.CurrentRow.Index > -1 Then
-                    codAlimento = DataGridViewAlimentosRel.CurrentRow.Cells(2).Value
+                    mFiltro.codAlimentacao = DataGridViewAlimentosRel.CurrentRow.Cells(2).Value
                 End If
 
                 Try
