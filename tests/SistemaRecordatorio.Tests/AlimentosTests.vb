@@ -46,13 +46,6 @@ Public Class AlimentosTests
     End Sub
 
     ''' <summary>The rows of a query, each with its columns joined by "|".</summary>
-    Private Shared Function Tabela(ByVal sql As String) As String()
-        Dim q As New cBancoDados.TQuery
-        q.SQL_Add(sql)
-        q.Open()
-        Return q.Dados.Cast(Of DataRowView)().Select(Function(l) String.Join("|", l.Row.ItemArray)).ToArray()
-    End Function
-
     ''' <summary>
     ''' J5: picking a food fills its lists (additions 2–5 enabled by the number of additions), and
     ''' what is set is saved and listed. The answers are coded as DoInsertAlimento does: question 5
@@ -102,7 +95,7 @@ Public Class AlimentosTests
         Dim respostas As String = "1|1|1|1|1|1|1|1|1|2|2|2|2|2|2|2"
         Assert.Equal({"1|3|8|2|3|3|8|2|3|0|0|0|0|" & datas & "|1|4|" & respostas,
                       "1|4|8|2|3|0|0|2|0|0|0|0|0|" & datas & "|2|4|" & respostas},
-                     Tabela("SELECT ENTREVISTADO_ID, ALIMENTO_ID, HORA, LOCAL_ID, OCASIAO_ID, PREPARACAO_ID, TIPO_UNIDADE_ID, QUANTIDADE, " &
+                     Roteiro.Tabela("SELECT ENTREVISTADO_ID, ALIMENTO_ID, HORA, LOCAL_ID, OCASIAO_ID, PREPARACAO_ID, TIPO_UNIDADE_ID, QUANTIDADE, " &
                             "ADICAO_ID, ADICAO_ID_2, ADICAO_ID_3, ADICAO_ID_4, ADICAO_ID_5, DATA, DIA_RECORDADO, ATIPICO, UTILIZA_FREQUENTEMENTE, " &
                             "HABITO, UTILIZOU_1, UTILIZOU_2, UTILIZOU_3, UTILIZOU_4, UTILIZOU_5, UTILIZOU_6, UTILIZOU_7, UTILIZOU_8, FAZ_DIETA, " &
                             "DIETA_PARA_1, DIETA_PARA_2, DIETA_PARA_3, DIETA_PARA_4, DIETA_PARA_5, DIETA_PARA_6 FROM T_ALIMENTACAO ORDER BY ID"))
@@ -152,9 +145,9 @@ Public Class AlimentosTests
 
         Assert.Equal({"O alimento ""TAPIOCA"" não consta em nossa base de dados. Dejesa adicioná-lo?", "É obrigátorio escolher a preparação",
                       "É obrigátorio escolher a unidade", "Salvo com Sucesso!"}, r.Mensagens)
-        Assert.Equal({"15|TAPIOCA"}, Tabela("SELECT ID, NOME FROM T_ALIMENTO WHERE CODALIMENTO = 1"))
-        Assert.Equal({"3"}, Tabela("SELECT PREPARACAO_ID FROM T_ALIMENTO_PREPARACAO WHERE ALIMENTO_ID = 15"))
-        Assert.Equal({"1", "2", "3"}, Tabela("SELECT TIPO_UNIDADE_ID FROM T_ALIMENTO_TIPOUNIDADE WHERE ALIMENTO_ID = 15 ORDER BY 1"))
+        Assert.Equal({"15|TAPIOCA"}, Roteiro.Tabela("SELECT ID, NOME FROM T_ALIMENTO WHERE CODALIMENTO = @p0", 1))
+        Assert.Equal({"3"}, Roteiro.Tabela("SELECT PREPARACAO_ID FROM T_ALIMENTO_PREPARACAO WHERE ALIMENTO_ID = @p0", 15))
+        Assert.Equal({"1", "2", "3"}, Roteiro.Tabela("SELECT TIPO_UNIDADE_ID FROM T_ALIMENTO_TIPOUNIDADE WHERE ALIMENTO_ID = @p0 ORDER BY 1", 15))
     End Sub
 
     ''' <summary>
@@ -163,9 +156,7 @@ Public Class AlimentosTests
     ''' </summary>
     <Fact>
     Public Sub Alimento_incluido_como_novo_e_excluido_com_seus_registros_e_ligacoes()
-        Roteiro.Executa("INSERT INTO T_ALIMENTO (ID, NOME, CODALIMENTO) VALUES (15, 'TAPIOCA', 1)")
-        Roteiro.Executa("INSERT INTO T_ALIMENTO_PREPARACAO (ALIMENTO_ID, PREPARACAO_ID) VALUES (15, 1)")
-        Roteiro.Executa("INSERT INTO T_ALIMENTO_TIPOUNIDADE (ALIMENTO_ID, TIPO_UNIDADE_ID) VALUES (15, 1)")
+        Roteiro.NovoAlimento(15, "TAPIOCA", 1, 1)
         Roteiro.Registra(1, 15, 8, 1, 1)
         Roteiro.Registra(2, 15, 9, 1, 1)
         Roteiro.Registra(1, 1, 12, 1, 1)
@@ -185,9 +176,9 @@ Public Class AlimentosTests
         r.Executar(AddressOf Main.main)
 
         Assert.Equal({"Deseja excluir esse?", "Excluído com Sucesso!"}, r.Mensagens)
-        Assert.Empty(Tabela("SELECT ID FROM T_ALIMENTO WHERE ID = 15 UNION ALL SELECT ALIMENTO_ID FROM T_ALIMENTO_PREPARACAO WHERE ALIMENTO_ID = 15 " &
-                            "UNION ALL SELECT ALIMENTO_ID FROM T_ALIMENTO_TIPOUNIDADE WHERE ALIMENTO_ID = 15"))
-        Assert.Equal({"3"}, Tabela("SELECT ID FROM T_ALIMENTACAO"))
+        Assert.Empty(Roteiro.Tabela("SELECT ID FROM T_ALIMENTO WHERE ID = @p0 UNION ALL SELECT ALIMENTO_ID FROM T_ALIMENTO_PREPARACAO WHERE ALIMENTO_ID = @p0 " &
+                                    "UNION ALL SELECT ALIMENTO_ID FROM T_ALIMENTO_TIPOUNIDADE WHERE ALIMENTO_ID = @p0", 15))
+        Assert.Equal({"3"}, Roteiro.Tabela("SELECT ID FROM T_ALIMENTACAO"))
     End Sub
 
     ''' <summary>
@@ -230,7 +221,7 @@ Public Class AlimentosTests
 
         Assert.Equal({Recusa, "Deseja deletar esse Alimento?", "Deseja deletar esse Alimento?", "Excluído com Sucesso!", Recusa,
                       "Deseja deletar esse Alimento?", "Excluído com Sucesso!", "Salvo com Sucesso!", Recusa}, r.Mensagens)
-        Assert.Equal({"3|2|1", "4|1|6"}, Tabela("SELECT ID, ENTREVISTADO_ID, ALIMENTO_ID FROM T_ALIMENTACAO ORDER BY ID"))
+        Assert.Equal({"3|2|1", "4|1|6"}, Roteiro.Tabela("SELECT ID, ENTREVISTADO_ID, ALIMENTO_ID FROM T_ALIMENTACAO ORDER BY ID"))
     End Sub
 
 End Class

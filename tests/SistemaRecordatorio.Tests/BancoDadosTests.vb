@@ -6,9 +6,12 @@ Public Class BancoDadosTests
         Roteiro.BancoNovo()
     End Sub
 
-    Private Shared Function Consulta(ByVal sql As String) As TQuery
+    Private Shared Function Consulta(ByVal sql As String, ParamArray valores() As Object) As TQuery
         Dim q As New TQuery
         q.SQL_Add(sql)
+        For i As Integer = 0 To valores.Length - 1
+            q.Parameter_Add("@p" & i, valores(i))
+        Next
         q.Open()
         Return q
     End Function
@@ -39,14 +42,14 @@ Public Class BancoDadosTests
         Assert.False(q.Locate("NOME", "xyz", LocateOptions.CasePartialKey))
 
         Dim insere As New TQuery
-        insere.SQL_Add("INSERT INTO T_ALIMENTO (ID, NOME, CODALIMENTO) VALUES (@ID, @NOME, NULL)")
+        insere.SQL_Add("INSERT INTO T_ALIMENTO (ID, NOME) VALUES (@ID, @NOME)")
         insere.Parameter_Add("@ID", 100)
         insere.Parameter_Add("@NOME", "AAA")
         insere.ExecSQL()
         q.Refresh()
         Assert.Equal(lidos + 1, q.RecordCount)
         Assert.Equal(2, q.RecNo)
-        Assert.Equal("", Consulta("SELECT CODALIMENTO FROM T_ALIMENTO WHERE ID = 100").FieldByName("CODALIMENTO").AsString)
+        Assert.Equal("", Consulta("SELECT CODALIMENTO FROM T_ALIMENTO WHERE ID = @p0", 100).FieldByName("CODALIMENTO").AsString)
     End Sub
 
     <Fact>
@@ -57,14 +60,14 @@ Public Class BancoDadosTests
         q.Parameter_Add("@NOME", "MEL")
         TDatabase.StartTransacton()
         q.ExecSQL()
-        Assert.Equal(1, Consulta("SELECT ID FROM T_ADICAO WHERE NOME = 'MEL'").RecordCount)
+        Assert.Equal(1, Consulta("SELECT ID FROM T_ADICAO WHERE NOME = @p0", "MEL").RecordCount)
         TDatabase.Rollback()
-        Assert.True(Consulta("SELECT ID FROM T_ADICAO WHERE NOME = 'MEL'").IsEmpty)
+        Assert.True(Consulta("SELECT ID FROM T_ADICAO WHERE NOME = @p0", "MEL").IsEmpty)
 
         TDatabase.StartTransacton()
         q.ExecSQL()
         TDatabase.Commit()
-        Assert.Equal("50", Consulta("SELECT ID FROM T_ADICAO WHERE NOME = 'MEL'").FieldByName("ID").AsString)
+        Assert.Equal("50", Consulta("SELECT ID FROM T_ADICAO WHERE NOME = @p0", "MEL").FieldByName("ID").AsString)
     End Sub
 
     <Fact>

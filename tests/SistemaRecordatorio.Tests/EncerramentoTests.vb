@@ -20,13 +20,6 @@ Public Class EncerramentoTests
         Return p.DataGridViewAlimentosRel.Rows.Cast(Of DataGridViewRow)().ToList()
     End Function
 
-    Private Shared Function Registros() As Integer
-        Dim q As New cBancoDados.TQuery
-        q.SQL_Add("SELECT ID FROM T_ALIMENTACAO")
-        q.Open()
-        Return q.RecordCount
-    End Function
-
     ''' <summary>
     ''' J10: pupil 1 chosen on tab 1 and reviewed; a food with no preparation leaves the recall
     ''' incomplete until it is deleted from the review grid.
@@ -73,7 +66,7 @@ Public Class EncerramentoTests
         Roteiro.Registra(1, 1, 12, 1, 1)
         Roteiro.Registra(1, 5, 7, 5, 4)
         Roteiro.Registra(3, 6, 10, 77, 7)   ' preparation 77 does not exist
-        Roteiro.Executa("UPDATE T_ALIMENTACAO SET QUANTIDADE = '1,5' WHERE ID = 3")
+        Roteiro.Executa("UPDATE T_ALIMENTACAO SET QUANTIDADE = @p0 WHERE ID = @p1", "1,5", 3)
         Dim alunos As String = Nothing
         Dim r As New Roteiro
         r.Passo(Sub(f)
@@ -113,9 +106,7 @@ Public Class EncerramentoTests
     ''' </summary>
     <Fact>
     Public Sub Encerrar_exporta_e_esvazia_recusa_enquanto_a_descarga_existe_e_depois_exporta_so_o_novo()
-        Roteiro.Executa("INSERT INTO T_ALIMENTO VALUES (15, 'TAPIOCA', 1)")
-        Roteiro.Executa("INSERT INTO T_ALIMENTO_PREPARACAO VALUES (15, 3)")
-        Roteiro.Executa("INSERT INTO T_ALIMENTO_TIPOUNIDADE VALUES (15, 11)")
+        Roteiro.NovoAlimento(15, "TAPIOCA", 3, 11)
         Roteiro.Registra(1, 15, 9, 3, 11)
         Roteiro.Registra(2, 1, 12, 1, 1)
         Dim primeira As DataSet = Nothing
@@ -143,7 +134,7 @@ Public Class EncerramentoTests
         Assert.Equal({"15 3"}, Valores(primeira, "T_ALIMENTO_PREPARACAO", "ALIMENTO_ID", "PREPARACAO_ID"))
         Assert.Equal({"15 11"}, Valores(primeira, "T_ALIMENTO_TIPOUNIDADE", "ALIMENTO_ID", "TIPO_UNIDADE_ID"))
         Assert.Equal({"3 6"}, Valores(Descarga(), "T_ALIMENTACAO", "ENTREVISTADO_ID", "ALIMENTO_ID"))
-        Assert.Equal(0, Registros())
+        Assert.Empty(Roteiro.Tabela("SELECT ID FROM T_ALIMENTACAO"))
     End Sub
 
     ''' <summary>
@@ -172,7 +163,7 @@ Public Class EncerramentoTests
 
         Assert.Equal({"Deseja encerrar Coleta?", "Erro: gera!", "Encerramento NÃO realizado!", "Deseja encerrar Coleta?", "Encerramento da coleta realizado com sucesso!"}, r.Mensagens)
         Assert.Equal({"1 1", "2 1"}, Valores(Descarga(), "T_ALIMENTACAO", "ENTREVISTADO_ID", "ALIMENTO_ID"))
-        Assert.Equal(0, Registros())
+        Assert.Empty(Roteiro.Tabela("SELECT ID FROM T_ALIMENTACAO"))
     End Sub
 
 End Class

@@ -145,13 +145,31 @@ Public Class Roteiro
         q.ExecSQL()
     End Sub
 
+    ''' <summary>The rows of a SELECT whose values are @p0, @p1, ..., each as "a|b|c".</summary>
+    Public Shared Function Tabela(ByVal sql As String, ParamArray valores() As Object) As String()
+        Dim q As New cBancoDados.TQuery
+        q.SQL_Add(sql)
+        For i As Integer = 0 To valores.Length - 1
+            q.Parameter_Add("@p" & i, valores(i))
+        Next
+        q.Open()
+        Return q.Dados.Cast(Of DataRowView)().Select(Function(l) String.Join("|", l.Row.ItemArray)).ToArray()
+    End Function
+
+    ''' <summary>A food added as new (CODALIMENTO 1) with one preparation and one unit.</summary>
+    Public Shared Sub NovoAlimento(ByVal id As Integer, ByVal nome As String, ByVal preparacao As Integer, ByVal unidade As Integer)
+        Executa("INSERT INTO T_ALIMENTO (ID, NOME, CODALIMENTO) VALUES (@p0, @p1, @p2)", id, nome, 1)
+        Executa("INSERT INTO T_ALIMENTO_PREPARACAO (ALIMENTO_ID, PREPARACAO_ID) VALUES (@p0, @p1)", id, preparacao)
+        Executa("INSERT INTO T_ALIMENTO_TIPOUNIDADE (ALIMENTO_ID, TIPO_UNIDADE_ID) VALUES (@p0, @p1)", id, unidade)
+    End Sub
+
     ''' <summary>A recorded food of a pupil, with every question answered "sim" and frequency 1.</summary>
     Public Shared Sub Registra(ByVal aluno As Integer, ByVal alimento As Integer, ByVal hora As Integer, ByVal preparacao As Integer, ByVal unidade As Integer)
         Dim id As Integer = New cBancoDados.TFuncoes().GeraId("T_ALIMENTACAO", "ID", "")
         Executa("INSERT INTO T_ALIMENTACAO (ID, ENTREVISTADO_ID, HORA, QUANTIDADE, DATA, LOCAL_ID, OCASIAO_ID, PREPARACAO_ID, TIPO_UNIDADE_ID, ALIMENTO_ID, " &
                 "UTILIZA_FREQUENTEMENTE, HABITO, UTILIZOU_1, UTILIZOU_2, UTILIZOU_3, UTILIZOU_4, UTILIZOU_5, UTILIZOU_6, UTILIZOU_7, UTILIZOU_8, FAZ_DIETA, " &
-                "DIETA_PARA_1, DIETA_PARA_2, DIETA_PARA_3, DIETA_PARA_4, DIETA_PARA_5, DIETA_PARA_6) VALUES (@p0, @p1, @p2, '1', '15/12/2026', 2, 1, @p3, @p4, @p5, " &
-                "1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1)", id, aluno, hora, preparacao, unidade, alimento)
+                "DIETA_PARA_1, DIETA_PARA_2, DIETA_PARA_3, DIETA_PARA_4, DIETA_PARA_5, DIETA_PARA_6) VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, " &
+                "@p6, @p6, @p6, @p6, @p6, @p6, @p6, @p6, @p6, @p6, @p6, @p6, @p6, @p6, @p6, @p6, @p6)", id, aluno, hora, "1", "15/12/2026", 2, 1, preparacao, unidade, alimento)
     End Sub
 
     ''' <summary>Answers the five questions of tab 1: frequency 1, every item "sim", diet "não".</summary>

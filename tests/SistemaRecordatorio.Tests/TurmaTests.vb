@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' J17: the class register (frmTurma on frmCadastro), opened as Button8 opens it.
 ''' A step that opens a modal window checks its results after the click returns.
@@ -18,8 +16,7 @@ Public Class TurmaTests
     Private Shared Sub Escolher(ByVal t As frmTurma, ByVal id As String)
         Dim linha As DataGridViewRow = Linhas(t).First(Function(l) CStr(l.Cells("ID_TURMA").Value) = id)
         t.gridOpcao.CurrentCell = linha.Cells("NOME_TURMA")
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance) _
-            .Invoke(t.gridOpcao, {New DataGridViewCellEventArgs(1, linha.Index)})
+        Roteiro.Dispara(t.gridOpcao, "OnCellClick", New DataGridViewCellEventArgs(1, linha.Index))
     End Sub
 
     <Fact>
