@@ -40,9 +40,7 @@ Public Class AlimentosTests
 
     ''' <summary>Clicks column 0 (delete) of the grid's first row.</summary>
     Private Shared Sub ExcluiPrimeira(ByVal p As frmPrincipal)
-        Dim g As DataGridView = p.DataGridViewAlimentosAdicionados
-        g.CurrentCell = g.Rows(0).Cells(0)
-        Roteiro.Dispara(g, "OnCellClick", New DataGridViewCellEventArgs(0, 0))
+        Roteiro.Clica(p.DataGridViewAlimentosAdicionados, 0, 0)
     End Sub
 
     ''' <summary>The rows of a query, each with its columns joined by "|".</summary>

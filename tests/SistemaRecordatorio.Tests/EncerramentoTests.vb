@@ -16,10 +16,6 @@ Public Class EncerramentoTests
         Return IO.Path.Combine(cBancoDados.DiretorioAplicacao, nome)
     End Function
 
-    Private Shared Function Linhas(ByVal p As frmPrincipal) As List(Of DataGridViewRow)
-        Return p.DataGridViewAlimentosRel.Rows.Cast(Of DataGridViewRow)().ToList()
-    End Function
-
     ''' <summary>
     ''' J10: pupil 1 chosen on tab 1 and reviewed; a food with no preparation leaves the recall
     ''' incomplete until it is deleted from the review grid.
@@ -39,15 +35,14 @@ Public Class EncerramentoTests
                     p.btnProximo.PerformClick()
                     p.btnProximo.PerformClick()
                     Assert.Equal(3, p.TabControl1.SelectedIndex)
-                    Assert.Equal({"7", "8", "9", "12"}, Linhas(p).Select(Function(l) CStr(l.Cells(5).Value)))
-                    Assert.Equal({Color.LightGreen, Color.LightGreen, Color.Salmon, Color.LightGreen}, Linhas(p).Select(Function(l) l.DefaultCellStyle.BackColor))
+                    Assert.Equal({"7", "8", "9", "12"}, Roteiro.Linhas(p.DataGridViewAlimentosRel).Select(Function(l) CStr(l.Cells(5).Value)))
+                    Assert.Equal({Color.LightGreen, Color.LightGreen, Color.Salmon, Color.LightGreen}, Roteiro.Linhas(p.DataGridViewAlimentosRel).Select(Function(l) l.DefaultCellStyle.BackColor))
                     p.btnProximo.PerformClick()
                     Assert.Equal(3, p.TabControl1.SelectedIndex)
 
-                    p.DataGridViewAlimentosRel.CurrentCell = p.DataGridViewAlimentosRel.Rows(2).Cells(3)
-                    Roteiro.Dispara(p.DataGridViewAlimentosRel, "OnCellClick", New DataGridViewCellEventArgs(0, 2))
-                    Assert.Equal({"7", "8", "12"}, Linhas(p).Select(Function(l) CStr(l.Cells(5).Value)))
-                    Assert.All(Linhas(p), Sub(l) Assert.Equal(Color.LightGreen, l.DefaultCellStyle.BackColor))
+                    Roteiro.Clica(p.DataGridViewAlimentosRel, 0, 2)
+                    Assert.Equal({"7", "8", "12"}, Roteiro.Linhas(p.DataGridViewAlimentosRel).Select(Function(l) CStr(l.Cells(5).Value)))
+                    Assert.All(Roteiro.Linhas(p.DataGridViewAlimentosRel), Sub(l) Assert.Equal(Color.LightGreen, l.DefaultCellStyle.BackColor))
                     p.btnProximo.PerformClick()
                     Assert.Equal(4, p.TabControl1.SelectedIndex)
                     p.btnSair.PerformClick()

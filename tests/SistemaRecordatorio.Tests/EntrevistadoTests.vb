@@ -9,17 +9,6 @@ Public Class EntrevistadoTests
         Roteiro.BancoNovo()
     End Sub
 
-    Private Shared Function Linhas(ByVal t As frmCadastroEntrevistado) As List(Of DataGridViewRow)
-        Return t.gridOpcao.Rows.Cast(Of DataGridViewRow)().ToList()
-    End Function
-
-    ''' <summary>Clicks the grid row of the pupil (a test can't click a cell, hence OnCellClick).</summary>
-    Private Shared Sub Escolher(ByVal t As frmCadastroEntrevistado, ByVal id As String)
-        Dim linha As DataGridViewRow = Linhas(t).First(Function(l) CStr(l.Cells("ID_ALUNO").Value) = id)
-        t.gridOpcao.CurrentCell = linha.Cells("NOME")
-        Roteiro.Dispara(t.gridOpcao, "OnCellClick", New DataGridViewCellEventArgs(1, linha.Index))
-    End Sub
-
     <Fact>
     Public Sub Aluno_novo_ganha_o_proximo_numero_e_aparece_na_lista_de_alunos_da_tela_principal()
         Dim r As New Roteiro
@@ -40,7 +29,7 @@ Public Class EntrevistadoTests
                     t.dtpNascimento.Value = New Date(2012, 8, 4)
                     t.cmbEscola.SelectedIndex = t.cmbEscola.FindStringExact("COLÉGIO MACHADO DE ASSIS")
                     t.btnSalvar.PerformClick()
-                    Assert.Contains(Linhas(t), Function(l) CStr(l.Cells("ID_ALUNO").Value) = "7" AndAlso CStr(l.Cells("NOME_ESCOLA").Value) = "COLÉGIO MACHADO DE ASSIS")
+                    Assert.Contains(Roteiro.Linhas(t.gridOpcao), Function(l) CStr(l.Cells("ID_ALUNO").Value) = "7" AndAlso CStr(l.Cells("NOME_ESCOLA").Value) = "COLÉGIO MACHADO DE ASSIS")
                     t.btnSair.PerformClick()
                 End Sub)
         r.Executar(AddressOf Main.main)
@@ -53,14 +42,14 @@ Public Class EntrevistadoTests
         Dim r As New Roteiro
         r.Passo(Sub(f)
                     Dim t As frmCadastroEntrevistado = CType(f, frmCadastroEntrevistado)
-                    Escolher(t, "3")
+                    Roteiro.Escolhe(t.gridOpcao, "ID_ALUNO", "3")
                     Assert.Equal({"CARLA MENDES", "F", "14/07/2011", "COLÉGIO MACHADO DE ASSIS"}, {t.txtNome.Text, t.cmbSexo.Text, t.dtpNascimento.Value.ToString("dd/MM/yyyy"), t.cmbEscola.Text})
                     t.txtNome.Text = "CARLA MENDES SILVA"
                     t.btnSalvar.PerformClick()
-                    Assert.Equal("CARLA MENDES SILVA", Linhas(t).Single(Function(l) CStr(l.Cells("ID_ALUNO").Value) = "3").Cells("NOME").Value)
-                    Escolher(t, "3")
+                    Assert.Equal("CARLA MENDES SILVA", Roteiro.Linhas(t.gridOpcao).Single(Function(l) CStr(l.Cells("ID_ALUNO").Value) = "3").Cells("NOME").Value)
+                    Roteiro.Escolhe(t.gridOpcao, "ID_ALUNO", "3")
                     t.btnExcluir.PerformClick()
-                    Assert.Equal({"1", "2", "4", "5", "6"}, Linhas(t).Select(Function(l) CStr(l.Cells("ID_ALUNO").Value)))
+                    Assert.Equal({"1", "2", "4", "5", "6"}, Roteiro.Linhas(t.gridOpcao).Select(Function(l) CStr(l.Cells("ID_ALUNO").Value)))
                     t.Close()
                 End Sub)
         r.Executar(Sub() Main.Forms.AbreFormModal("frmCadastroEntrevistado"))

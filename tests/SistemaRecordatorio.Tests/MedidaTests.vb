@@ -10,11 +10,6 @@ Public Class MedidaTests
 
     Private Const Registro As String = "SELECT HORA, QUANTIDADE, LOCAL_ID, OCASIAO_ID, PREPARACAO_ID, TIPO_UNIDADE_ID, ADICAO_ID FROM T_ALIMENTACAO"
 
-    Private Shared Sub Editar(ByVal p As frmPrincipal)
-        p.DataGridViewAlimentosRel.CurrentCell = p.DataGridViewAlimentosRel.Rows(0).Cells(3)
-        Roteiro.Dispara(p.DataGridViewAlimentosRel, "OnCellClick", New DataGridViewCellEventArgs(1, 0))
-    End Sub
-
     <Fact>
     Public Sub Alimento_sem_unidade_completado_no_frmMedida_libera_a_revisao_e_Sair_nao_muda_nada()
         Roteiro.Registra(1, 3, 9, 3, 0)    ' pão francês, assado, no unit
@@ -27,10 +22,10 @@ Public Class MedidaTests
                     p.btnProximo.PerformClick()
                     p.btnProximo.PerformClick()
                     Assert.Equal(Color.Salmon, p.DataGridViewAlimentosRel.Rows(0).DefaultCellStyle.BackColor)
-                    Editar(p)
+                    Roteiro.Clica(p.DataGridViewAlimentosRel, 1, 0)
                     Assert.Equal(antes, Roteiro.Tabela(Registro))
                     Assert.Equal(Color.Salmon, p.DataGridViewAlimentosRel.Rows(0).DefaultCellStyle.BackColor)
-                    Editar(p)
+                    Roteiro.Clica(p.DataGridViewAlimentosRel, 1, 0)
                     Assert.Equal({"9|2|2|1|3|7|3"}, Roteiro.Tabela(Registro))
                     Assert.Equal(Color.LightGreen, p.DataGridViewAlimentosRel.Rows(0).DefaultCellStyle.BackColor)
                     p.btnProximo.PerformClick()

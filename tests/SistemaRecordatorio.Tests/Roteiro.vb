@@ -135,6 +135,22 @@ Public Class Roteiro
         controle.GetType().GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(controle, {args})
     End Sub
 
+    ''' <summary>The rows of a grid.</summary>
+    Public Shared Function Linhas(ByVal grade As DataGridView) As List(Of DataGridViewRow)
+        Return grade.Rows.Cast(Of DataGridViewRow)().ToList()
+    End Function
+
+    ''' <summary>Clicks a cell (a test can't click one: the cell is made current, then OnCellClick).</summary>
+    Public Shared Sub Clica(ByVal grade As DataGridView, ByVal coluna As Integer, ByVal linha As Integer)
+        grade.CurrentCell = grade.Rows(linha).Cells(coluna)
+        Dispara(grade, "OnCellClick", New DataGridViewCellEventArgs(coluna, linha))
+    End Sub
+
+    ''' <summary>Clicks the second column of the register grid's row whose column codigo holds id.</summary>
+    Public Shared Sub Escolhe(ByVal grade As DataGridView, ByVal codigo As String, ByVal id As String)
+        Clica(grade, 1, Linhas(grade).First(Function(l) CStr(l.Cells(codigo).Value) = id).Index)
+    End Sub
+
     ''' <summary>Runs a statement whose values are @p0, @p1, ...</summary>
     Public Shared Sub Executa(ByVal sql As String, ParamArray valores() As Object)
         Dim q As New cBancoDados.TQuery

@@ -8,17 +8,6 @@ Public Class TurmaTests
         Roteiro.BancoNovo()
     End Sub
 
-    Private Shared Function Linhas(ByVal t As frmTurma) As List(Of DataGridViewRow)
-        Return t.gridOpcao.Rows.Cast(Of DataGridViewRow)().ToList()
-    End Function
-
-    ''' <summary>Clicks the grid row of the class (a test can't click a cell, hence OnCellClick).</summary>
-    Private Shared Sub Escolher(ByVal t As frmTurma, ByVal id As String)
-        Dim linha As DataGridViewRow = Linhas(t).First(Function(l) CStr(l.Cells("ID_TURMA").Value) = id)
-        t.gridOpcao.CurrentCell = linha.Cells("NOME_TURMA")
-        Roteiro.Dispara(t.gridOpcao, "OnCellClick", New DataGridViewCellEventArgs(1, linha.Index))
-    End Sub
-
     <Fact>
     Public Sub Turma_nova_da_escola_ganha_o_proximo_ID_e_aparece_na_grade_e_na_tela_principal()
         Dim r As New Roteiro
@@ -37,7 +26,7 @@ Public Class TurmaTests
                     t.txtNome.Text = "6º ANO C"
                     t.cmbEscola.SelectedIndex = t.cmbEscola.FindStringExact("ESCOLA ESTADUAL CASTRO ALVES")
                     t.btnSalvar.PerformClick()
-                    Assert.Contains(Linhas(t), Function(l) CStr(l.Cells("ID_TURMA").Value) = "32" AndAlso CStr(l.Cells("NOME_TURMA").Value) = "6º ANO C")
+                    Assert.Contains(Roteiro.Linhas(t.gridOpcao), Function(l) CStr(l.Cells("ID_TURMA").Value) = "32" AndAlso CStr(l.Cells("NOME_TURMA").Value) = "6º ANO C")
                     t.btnSair.PerformClick()
                 End Sub)
         r.Executar(AddressOf Main.main)
@@ -49,13 +38,13 @@ Public Class TurmaTests
         Dim r As New Roteiro
         r.Passo(Sub(f)
                     Dim t As frmTurma = CType(f, frmTurma)
-                    Escolher(t, "12")
+                    Roteiro.Escolhe(t.gridOpcao, "ID_TURMA", "12")
                     t.txtNome.Text = "8º ANO C"
                     t.btnSalvar.PerformClick()
-                    Assert.Equal("8º ANO C", Linhas(t).Single(Function(l) CStr(l.Cells("ID_TURMA").Value) = "12").Cells("NOME_TURMA").Value)
-                    Escolher(t, "21")
+                    Assert.Equal("8º ANO C", Roteiro.Linhas(t.gridOpcao).Single(Function(l) CStr(l.Cells("ID_TURMA").Value) = "12").Cells("NOME_TURMA").Value)
+                    Roteiro.Escolhe(t.gridOpcao, "ID_TURMA", "21")
                     t.btnExcluir.PerformClick()
-                    Assert.Equal({"11", "12", "31"}, Linhas(t).Select(Function(l) CStr(l.Cells("ID_TURMA").Value)).OrderBy(Function(id) id))
+                    Assert.Equal({"11", "12", "31"}, Roteiro.Linhas(t.gridOpcao).Select(Function(l) CStr(l.Cells("ID_TURMA").Value)).OrderBy(Function(id) id))
                     t.Close()
                 End Sub)
         r.Executar(Sub() Main.Forms.AbreFormModal("frmTurma"))
@@ -86,8 +75,8 @@ Public Class TurmaTests
         r.Passo(Sub(f)
                     Dim t As frmTurma = CType(f, frmTurma)
                     t.btnPesquisar.PerformClick()
-                    Assert.NotEmpty(Linhas(t))
-                    Assert.All(Linhas(t), Sub(l) Assert.Equal("8º ANO B", l.Cells("NOME_TURMA").Value))
+                    Assert.NotEmpty(Roteiro.Linhas(t.gridOpcao))
+                    Assert.All(Roteiro.Linhas(t.gridOpcao), Sub(l) Assert.Equal("8º ANO B", l.Cells("NOME_TURMA").Value))
                     t.Close()
                 End Sub)
         r.Passo(Sub(f)
