@@ -255,7 +255,7 @@ Public Class cPesquisa
         Dim valor As String = fvalorFiltro(i).ToString
         If fopcao(i).GetHashCode() = eOpcao.Inteiro.GetHashCode() Or fopcao(i).GetHashCode() = eOpcao.numero.GetHashCode() Then
             Dim numero As Decimal
-            If Decimal.TryParse(valor.Trim(), Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, numero) Then
+            If Decimal.TryParse(valor.Trim().Replace(",", "."), Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, numero) Then
                 Return numero.ToString(Globalization.CultureInfo.InvariantCulture)
             End If
             Return "'" & valor.Replace("'", "''") & "'"
@@ -325,8 +325,10 @@ Public Class cPesquisa
     Public Sub mycombobox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim valueCombo As ComboBox = Nothing
         valueCombo = DirectCast(sender, ComboBox)
-        fvalorFiltroIni(Convert.ToInt16(valueCombo.Tag)) = CType(valueCombo.SelectedItem, cIndiceDescricao).ValorIni
-        fvalorFiltroFim(Convert.ToInt16(valueCombo.Tag)) = CType(valueCombo.SelectedItem, cIndiceDescricao).ValorFim
+        ' Typed text selects no item: it counts as the blank first item, so no filter is made.
+        Dim opcao As cIndiceDescricao = CType(If(valueCombo.SelectedItem, valueCombo.Items(0)), cIndiceDescricao)
+        fvalorFiltroIni(Convert.ToInt16(valueCombo.Tag)) = opcao.ValorIni
+        fvalorFiltroFim(Convert.ToInt16(valueCombo.Tag)) = opcao.ValorFim
     End Sub
     Public Sub mycomboboxOpcao_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
@@ -343,7 +345,11 @@ Public Class cPesquisa
         Dim valueCombo As DateTimePicker = Nothing
         valueCombo = DirectCast(sender, DateTimePicker)
         valueCombo.Width = 150
-        fvalorFiltro(Convert.ToInt16(valueCombo.Tag)) = mDate.aaaammdd(mDate.ddmmyyyy((valueCombo.Text)))
+        If valueCombo.Format = DateTimePickerFormat.Time Then
+            fvalorFiltro(Convert.ToInt16(valueCombo.Tag)) = valueCombo.Value.ToString("HH:mm:ss")
+        Else
+            fvalorFiltro(Convert.ToInt16(valueCombo.Tag)) = mDate.aaaammdd(mDate.ddmmyyyy((valueCombo.Text)))
+        End If
 
     End Sub
     Public Sub myTextBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)

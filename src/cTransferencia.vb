@@ -89,13 +89,13 @@ Public Class cTransferencia
     End Sub
     Public Sub descriptografaArquivo(ByVal entrada As String, ByVal saida As String)
         Dim oCripto As New cCriptografia
-        oCripto.criaChave(12345678)
+        oCripto.criaChave(My.Settings.ChaveCriptografia)
         oCripto.Decifrar(entrada, saida)
     End Sub
     Public Sub Criptografia()
         Dim oCripto As New cCriptografia
         Dim saida As String = Path.GetDirectoryName([Assembly].GetExecutingAssembly().GetModules()(0).FullyQualifiedName) & "\CARGA\"
-        oCripto.criaChave(12345678)
+        oCripto.criaChave(My.Settings.ChaveCriptografia)
         For i = 0 To fArquivos.Count - 1
             oCripto.Cifrar(saida & fArquivos(i), saida & Mid(fArquivos(i), 1, fArquivos(i).ToString.Length - 4) & "_#.XML")
         Next

@@ -91,6 +91,7 @@ Public Class cXML
             Dim Ds As DataSet = New DataSet
             Dim i As Integer
             Dim a As Integer
+            Dim falhou As Boolean = False
             If NoCnn Is Nothing Then
                 NoCnn = New SqlClient.SqlConnection(cBancoDados.ConnectionString())
                 NoCnn.Open()
@@ -104,7 +105,7 @@ Public Class cXML
             If System.IO.File.Exists(mXML.appPathCompleto & "\" & NomeArquivo) Then
                 Ds.ReadXml(mXML.appPathCompleto & "\" & NomeArquivo)
                 ' The file is deleted right after reading, so the pending-file checks no longer
-                ' see it, even if rows below fail.
+                ' see it; it is written again below when a row fails, so that row can be retried.
                 System.IO.File.Delete(mXML.appPathCompleto & "\" & NomeArquivo)
                 If Ds.Tables.Count = 0 Then
                     Exit Sub
@@ -134,22 +135,24 @@ Public Class cXML
                         ' Se possuir parâmetros.
                         If fParametroValor.Count > 0 Then
                             ' Executa comando da baixa de objeto.
-                            ExecutaUpdateSQLsemErro(fCommand, False, "")
+                            If Not ExecutaUpdateSQLsemErro(fCommand, False, "") Then falhou = True
                         End If
+                        fCommand.Dispose()
                     Catch ex As SqlClient.SqlException
-
+                        falhou = True
                         Windows.Forms.Cursor.Current = Windows.Forms.Cursors.Default
                         Windows.Forms.MessageBox.Show(ex.Message.ToString)
                         Windows.Forms.MessageBox.Show("Classe cXML - BaixaXML ")
 
                     Catch ex As Exception
-
+                        falhou = True
                         Windows.Forms.Cursor.Current = Windows.Forms.Cursors.Default
                         Windows.Forms.MessageBox.Show(ex.Message.ToString)
                         Windows.Forms.MessageBox.Show("Classe cXML - BaixaXML ")
 
                     End Try
                 Next
+                If falhou Then Ds.WriteXml(mXML.appPathCompleto & "\" & NomeArquivo)
                 Ds = Nothing
             Else
                 Main.Msg.msgInformation("Arquivo não existe!")
@@ -186,10 +189,9 @@ Public Class cXML
 
     Public Sub geraXML(ByVal NomeArquivo As String, ByVal SQL As String, ByVal Descricao As String, ByVal SQLdeleta As String)
         Try
-            ' This overload catches its own errors, so the delete below runs even when the export
-            ' fails.
-            geraXML(NomeArquivo, SQL, Descricao)
-            deletarTabela(SQLdeleta)
+            ' The three-argument overload catches its own errors and returns False on them, so the
+            ' table is deleted only when its rows were written.
+            If geraXML(NomeArquivo, SQL, Descricao) Then deletarTabela(SQLdeleta)
         Catch ex As Exception
 
             Windows.Forms.Cursor.Current = Windows.Forms.Cursors.Default
@@ -199,7 +201,7 @@ Public Class cXML
         End Try
     End Sub
 
-    Public Sub geraXML(ByVal NomeArquivo As String, ByVal SQL As String, ByVal Descricao As String)
+    Public Function geraXML(ByVal NomeArquivo As String, ByVal SQL As String, ByVal Descricao As String) As Boolean
 
         Try
             Dim Ds As DataSet = New DataSet
@@ -211,6 +213,7 @@ Public Class cXML
 
             Ds.WriteXml(mXML.appPathCompleto & "\" & NomeArquivo)
             Ds.Clear()
+            Return True
         Catch ex As SqlClient.SqlException
 
             Windows.Forms.Cursor.Current = Windows.Forms.Cursors.Default
@@ -225,7 +228,7 @@ Public Class cXML
         End Try
 
 
-    End Sub
+    End Function
 
     ''' <summary>
     ''' NomeArquivo is appended with no separator, so it must carry its own leading backslash.
@@ -339,16 +342,19 @@ Public Class cXML
         End Try
     End Sub
     ''' <summary>
-    ''' Errors are handled here and never reach the caller, so the import loop keeps going.
+    ''' Errors are handled here and never reach the caller, so the import loop keeps going; False
+    ''' tells it the row was not saved.
     ''' </summary>
-    Private Shared Sub ExecutaUpdateSQLsemErro(ByRef oCmd As SqlClient.SqlCommand, ByVal PblnAcusaErro As Boolean, ByVal PstrMensagemDeDuplicidade As String)
+    Private Shared Function ExecutaUpdateSQLsemErro(ByRef oCmd As SqlClient.SqlCommand, ByVal PblnAcusaErro As Boolean, ByVal PstrMensagemDeDuplicidade As String) As Boolean
         Try
             oCmd.Connection = NoCnn
             Dim piCountColunas As Short
             piCountColunas = CShort(oCmd.ExecuteNonQuery())
-            ' The parameters are cleared and the command disposed only when execution succeeds.
+            ' The parameters are cleared here only when execution succeeds; the caller disposes the
+            ' command either way.
             oCmd.Parameters.Clear()
             oCmd.Dispose()
+            Return True
         Catch ex As SqlClient.SqlException
             ' Error 25016 is treated as a repeated load. It is reported only when PblnAcusaErro is
             ' True.
@@ -357,11 +363,12 @@ Public Class cXML
                     MsgBox("O " & PstrMensagemDeDuplicidade & " já foi carregado." & vbNewLine & vbNewLine & _
                            "A carga para o " & PstrMensagemDeDuplicidade & " será ignorada.", MsgBoxStyle.Information, "Administração")
                 End If
+                Return True
             Else
                 MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Number.ToString())
             End If
 
         End Try
-    End Sub
+    End Function
 
 End Class

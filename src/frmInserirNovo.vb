@@ -277,6 +277,7 @@ Public Class frmInserirNovo
                 .ExecSQL()
             End With
         Catch ex As Exception
+            Throw
         End Try
     End Sub
     Public Sub insereAlimentoTipounidade(pTag As String)
@@ -292,6 +293,7 @@ Public Class frmInserirNovo
                 .ExecSQL()
             End With
         Catch ex As Exception
+            Throw
         End Try
     End Sub
     Public Sub insereAlimentoPreparacao(pTag As String)
@@ -307,6 +309,7 @@ Public Class frmInserirNovo
                 .ExecSQL()
             End With
         Catch ex As Exception
+            Throw
         End Try
     End Sub
     Private Sub SalvarPreparacao()
@@ -319,6 +322,7 @@ Public Class frmInserirNovo
                 End If
             Next
         Catch ex As Exception
+            Throw
         End Try
     End Sub
     Private Sub SalvarTipoUnidade()
@@ -334,6 +338,7 @@ Public Class frmInserirNovo
                 End If
             Next
         Catch ex As Exception
+            Throw
         End Try
     End Sub
     Private Sub Salvar()

@@ -141,7 +141,8 @@ Public Class frmModeloConsulta
             fLoad = True
             mAplicacao.Executa = False
             ' A new grid replaces the field on each rebuild, so handlers are attached here with
-            ' AddHandler rather than through WithEvents.
+            ' AddHandler rather than through WithEvents; disposing the old one takes it off the form.
+            DataGridConsulta.Dispose()
             DataGridConsulta = New DataGrid()
             AddHandler DataGridConsulta.KeyPress, AddressOf DataGridConsulta_KeyPress
             AddHandler DataGridConsulta.CurrentCellChanged, AddressOf DataGridConsulta_CurrentCellChanged
@@ -171,7 +172,7 @@ Public Class frmModeloConsulta
         CType(vEditResultado, frmModeloResultado).pQueryAux = pQuery
         If pQuery.RecNo >= 0 Then
             If Valida() Then
-                Main.Forms.AbreForm(New frmModeloResultado)
+                Main.Forms.AbreForm(CType(vEditResultado, frmModeloResultado))
                 ' Remembers the position before Refresh reloads the data, so the same row can be
                 ' selected again after rebinding.
                 DataSourceAnt = pQuery.RecNo

@@ -205,7 +205,9 @@ Public Class frmModeloForm
         Dim Tot, I As Integer
         Tot = Me.Controls.Count
         I = 0
-        While I < Tot
+        ' The live count is read on each pass: disposing the panel moves focus off its OK button,
+        ' and the LostFocus run of this routine may already have removed the other tagged control.
+        While I < Me.Controls.Count
             If TypeOf Me.Controls(I) Is Panel Then
                 If CType(Me.Controls(I), Panel).Tag = "M" Then
                     CType(Me.Controls(I), Panel).Dispose()

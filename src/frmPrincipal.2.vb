@@ -207,6 +207,7 @@ Partial Public Class frmPrincipal
 
             End If
         Catch ex As Exception
+            Main.Msg.msgErro("Erro: AbrirUtilizaFrequente!")
         End Try
     End Sub
 
@@ -340,6 +341,7 @@ Partial Public Class frmPrincipal
 
             End If
         Catch
+            Main.Msg.msgErro("Erro: btnProximo!")
         End Try
     End Sub
 
@@ -401,6 +403,7 @@ Partial Public Class frmPrincipal
                 End With
             End If
         Catch
+            Main.Msg.msgErro("Erro: TabControl1!")
         End Try
     End Sub
 
@@ -522,16 +525,16 @@ Partial Public Class frmPrincipal
     Public Sub PreencheGridAlimentosAdicionados()
         Try
             Dim sqlPreecheGridAlimentoAdicionado As String
-            ' Because these are inner joins, only rows whose ALIMENTO_ID and PREPARACAO_ID both
-            ' exist in their tables appear in the grid.
+            ' Only rows whose ALIMENTO_ID exists appear in the grid; the outer join keeps a row whose
+            ' PREPARACAO_ID has no match, such as 0, with no preparation name.
             sqlPreecheGridAlimentoAdicionado = " SELECT A.ID, AL.NOME ALIMENTO, P.NOME PREPARACAO, A.HORA, " & _
                                             "CASE A.LOCAL_ID " & _
                                                 "WHEN 1 THEN 'NA RUA' " & _
                                                 "WHEN 2 THEN  'EM CASA' " & _
                                                 "WHEN 3 THEN  'NA ESCOLA' " & _
                                             "END AS LOCAL " & _
-                                            "FROM T_ALIMENTACAO A, T_PREPARACAO P, T_ALIMENTO AL " & _
-                                            " WHERE AL.ID = A.ALIMENTO_ID AND P.ID = A.PREPARACAO_ID " & _
+                                            "FROM T_ALIMENTACAO A LEFT JOIN T_PREPARACAO P ON P.ID = A.PREPARACAO_ID, T_ALIMENTO AL " & _
+                                            " WHERE AL.ID = A.ALIMENTO_ID " & _
                                             " AND ENTREVISTADO_ID = '" & Replace(mFiltro.NumeroAlunoAtual, "'", "''") & "'"
             ' btnSalvaAlimento selects the last grid row after saving, so it relies on this order
             ' by A.ID.
@@ -575,7 +578,7 @@ Partial Public Class frmPrincipal
                     Main.Forms.AbreFormModal("frmInserirNovo")
                     txtAlimentacao.Text = ""
                 End If
-            ElseIf txtAlimentacao.Text <> "" And codAlimento <> "" Then
+            ElseIf txtAlimentacao.Text <> "" And codAlimento <> "" And cmbUnidade.Text <> "" Then
                 DoInsertAlimento()
                 ' The insert runs in a transaction. Any exception in this handler triggers the
                 ' Rollback below and a generic error message.

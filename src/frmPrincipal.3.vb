@@ -371,10 +371,10 @@ Partial Public Class frmPrincipal
             txtcodAluno2.Text = mFiltro.NumeroAlunoAtual
             txtNomeAluno.Text = cmbAluno.Text
 
-            ' The inner joins drop any entry whose preparation or unit ID has no matching row,
-            ' including entries stored with 0. LOCAL is NULL for codes other than 1 to 3. Doubling
-            ' quotes keeps the student number inside its string literal.
-            Dim SQL As String = " SELECT A.ID, AL.NOME ALIMENTO, P.NOME PREPARACAO, A.HORA, CASE A.LOCAL_ID WHEN 1 THEN 'NA RUA' WHEN 2 THEN  'EM CASA' WHEN 3 THEN  'NA ESCOLA' END AS LOCAL, TU.NOME AS UNIDADE, A.QUANTIDADE AS QUANTIDADE FROM T_ALIMENTACAO A, T_PREPARACAO P, T_ALIMENTO AL, T_TIPOUNIDADE TU  WHERE AL.ID = A.ALIMENTO_ID AND P.ID = A.PREPARACAO_ID AND TU.ID = A.TIPO_UNIDADE_ID  AND ENTREVISTADO_ID = '" & Replace(mFiltro.NumeroAlunoAtual, "'", "''") & "'"
+            ' The outer joins keep an entry whose preparation or unit ID has no matching row, such as
+            ' one stored with 0; its name is then NULL. LOCAL is NULL for codes other than 1 to 3.
+            ' Doubling quotes keeps the student number inside its string literal.
+            Dim SQL As String = " SELECT A.ID, AL.NOME ALIMENTO, P.NOME PREPARACAO, A.HORA, CASE A.LOCAL_ID WHEN 1 THEN 'NA RUA' WHEN 2 THEN  'EM CASA' WHEN 3 THEN  'NA ESCOLA' END AS LOCAL, TU.NOME AS UNIDADE, A.QUANTIDADE AS QUANTIDADE FROM T_ALIMENTACAO A LEFT JOIN T_PREPARACAO P ON P.ID = A.PREPARACAO_ID LEFT JOIN T_TIPOUNIDADE TU ON TU.ID = A.TIPO_UNIDADE_ID, T_ALIMENTO AL  WHERE AL.ID = A.ALIMENTO_ID AND ENTREVISTADO_ID = '" & Replace(mFiltro.NumeroAlunoAtual, "'", "''") & "'"
 
             SQL &= " ORDER BY A.HORA "
 
@@ -425,7 +425,7 @@ Partial Public Class frmPrincipal
 
                     ' A row is green only when columns 2 to 7 are all non-blank. It is painted
                     ' salmon first, so any blank cell leaves it salmon.
-                    If Trim(DataGridViewAlimentosRel.Item(2, i).Value) <> "" And Trim(DataGridViewAlimentosRel.Item(3, i).Value) <> "" And Trim(DataGridViewAlimentosRel.Item(4, i).Value) <> "" And Trim(DataGridViewAlimentosRel.Item(5, i).Value) <> "" And Trim(DataGridViewAlimentosRel.Item(6, i).Value) <> "" And Trim(DataGridViewAlimentosRel.Item(7, i).Value) <> "" Then
+                    If Trim(DataGridViewAlimentosRel.Item(2, i).FormattedValue) <> "" And Trim(DataGridViewAlimentosRel.Item(3, i).FormattedValue) <> "" And Trim(DataGridViewAlimentosRel.Item(4, i).FormattedValue) <> "" And Trim(DataGridViewAlimentosRel.Item(5, i).FormattedValue) <> "" And Trim(DataGridViewAlimentosRel.Item(6, i).FormattedValue) <> "" And Trim(DataGridViewAlimentosRel.Item(7, i).FormattedValue) <> "" Then
                         DataGridViewAlimentosRel.Rows(i).DefaultCellStyle.BackColor = Color.LightGreen
                     Else
                         RecordatorioLiberado = False
@@ -433,9 +433,8 @@ Partial Public Class frmPrincipal
                     End If
 
                     ' Column 5 is read as an hour of the day. An empty or "0" hour is skipped. A
-                    ' value that CInt cannot convert throws, and the empty Catch then ends the
-                    ' method without showing any notice.
-                    If Trim(DataGridViewAlimentosRel.Item(5, i).Value) <> "" And Trim(DataGridViewAlimentosRel.Item(5, i).Value) <> "0" Then
+                    ' NULL cell is read as empty through its formatted value.
+                    If Trim(DataGridViewAlimentosRel.Item(5, i).FormattedValue) <> "" And Trim(DataGridViewAlimentosRel.Item(5, i).FormattedValue) <> "0" Then
                         If total = 25 Then
                             total = CInt(DataGridViewAlimentosRel.Item(5, i).Value)
                         Else

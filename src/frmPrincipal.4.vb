@@ -33,9 +33,8 @@ Partial Public Class frmPrincipal
             cBancoDados.TDatabase.StartTransacton()
             oQuery = New cBancoDados.TQuery
             With oQuery
-                ' A failure in any of the four deletes is reported here, and execution then falls
-                ' through to the commit. Only an exception outside this block reaches the
-                ' Rollback.
+                ' A failure in any of the four deletes is reported here and passed on to the
+                ' Rollback below, so the commit runs only when all four succeeded.
                 Try '#### se der erro eu apenas mando msg e dou rollback
                     '#### deleta alimento sem preparação
                     .SQL_Clear()
@@ -67,6 +66,7 @@ Partial Public Class frmPrincipal
 
                 Catch ex As Exception
                     Main.Msg.msgErro("Erro: Delete!")
+                    Throw
                 End Try
                 cBancoDados.TDatabase.Commit()
                 Main.Msg.msgInformation("Excluído com Sucesso!")
@@ -277,8 +277,8 @@ Partial Public Class frmPrincipal
             Me.LblStatus.Refresh()
             ' Only T_ALIMENTACAO is emptied here, and only after WriteXml has returned, because a
             ' failed write jumps to the catch first. New foods and their preparation and unit
-            ' links stay in their tables. deletarTabela shows its own message on error and returns
-            ' normally, so gera still reaches the commit.
+            ' links stay in their tables. deletarTabela shows its own message on error and passes
+            ' the error on, so gera rolls back instead of reaching the commit.
             deletarTabela("DELETE FROM T_ALIMENTACAO")
 
             Me.ProgressBar1.Visible = False
@@ -293,15 +293,17 @@ Partial Public Class frmPrincipal
 
         Catch ex As Exception
             cBancoDados.TDatabase.Rollback()
+            Me.ProgressBar1.Visible = False
+            Me.LblStatus.Visible = False
+            System.Windows.Forms.Cursor.Current = Cursors.Default
             Main.Msg.msgErro("Erro: gera!")
         End Try
     End Function
 
     ''' <summary>
     ''' Runs SQL, names its first table NomeTabela and appends a copy of it to the form-level ds,
-    ''' which it returns. Table names must be unique within ds. Adding a second table with the same
-    ''' name throws DuplicateNameException, which is shown by MessageBox, and ds comes back without
-    ''' that table.
+    ''' which it returns. Table names must be unique within ds. A failing query, or a second table
+    ''' with the same name, is shown by MessageBox and the error is passed on to the caller.
     ''' </summary>
     Public Function geraDataset(ByVal SQL As String, ByVal NomeTabela As String) As DataSet
         Try
@@ -317,13 +319,13 @@ Partial Public Class frmPrincipal
             System.Windows.Forms.Cursor.Current = Cursors.Default
             MessageBox.Show(ex.Message.ToString())
             MessageBox.Show("Classe cXML - GerarXML")
-            Return ds
+            Throw
         End Try
 
     End Function
 
     ''' <summary>
-    ''' Runs the statement as given. On error it only shows a message, and the caller continues.
+    ''' Runs the statement as given. On error it shows a message and passes the error on.
     ''' </summary>
     Public Sub deletarTabela(ByVal nSQLdeleta As String)
         Dim oQueryDeleta As cBancoDados.TQuery
@@ -333,6 +335,7 @@ Partial Public Class frmPrincipal
             oQueryDeleta.ExecSQL()
         Catch ex As Exception
             Main.Msg.msgErro("Erro: deletarTabela!")
+            Throw
         End Try
     End Sub
 
@@ -387,19 +390,19 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub Button9_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDescarga.Click
-
+        Dim sw As System.IO.StreamWriter = Nothing
         Try
             Dim oQuery As New cBancoDados.TQuery
             ' The writer opens before the query runs. If resultado.csv is held open by another
             ' program, this constructor throws and the catch shows the "close the file" message.
-            Dim sw As New System.IO.StreamWriter(cBancoDados.DiretorioAplicacao & "\resultado.csv")
+            sw = New System.IO.StreamWriter(cBancoDados.DiretorioAplicacao & "\resultado.csv")
             Main.Msg.msgErro("O arquivo será gravado no diretório: " & cBancoDados.DiretorioAplicacao & "\resultado.csv")
 
             With oQuery
                 .SQL_Clear()
-                ' These are inner joins, so a consumption row without a matching food,
-                ' preparation, unit or pupil does not appear in the CSV. An occasion or place code
-                ' outside the CASE lists yields NULL.
+                ' A consumption row without a matching food or pupil does not appear in the CSV; one
+                ' without a matching preparation or unit (stored as 0) does, with those fields empty.
+                ' An occasion or place code outside the CASE lists yields NULL.
                 .SQL_Add(" SELECT ALU.ID_ALUNO, ALU.NOME, ALU.SEXO, ALU.DT_NASC, A.ID, AL.NOME ALIMENTO, " & _
                          "AL.CODALIMENTO CODALIMENTO, P.NOME PREPARACAO, A.PREPARACAO_ID, A.HORA, " & _
                          "CASE A.OCASIAO_ID WHEN 1 THEN 'CAFE DA MANHA' WHEN 2 THEN  'ALMOCO' WHEN 3 THEN  'LANCHE' WHEN 4 THEN  'JANTAR' WHEN 5 THEN  'CEIA' " & _
@@ -411,8 +414,8 @@ Partial Public Class frmPrincipal
                          "CASE AL.CODALIMENTO WHEN 1 THEN 'S' ELSE 'N' END AS CODALIMENTONOVO, " & _
                          "A.UTILIZA_FREQUENTEMENTE  " & _
                          ",A.UTILIZA, A.HABITO, A.UTILIZOU_1, A.UTILIZOU_2, A.UTILIZOU_3, A.UTILIZOU_4, A.UTILIZOU_5, A.UTILIZOU_6, A.UTILIZOU_7, A.UTILIZOU_8, A.FAZ_DIETA, A.DIETA_PARA_1, A.DIETA_PARA_2, A.DIETA_PARA_3, A.DIETA_PARA_4, A.DIETA_PARA_5, A.DIETA_PARA_6, A.ADICAO_ID, A.ADICAO_ID_2, A.ADICAO_ID_3, A.ADICAO_ID_4, A.ADICAO_ID_5, A.DIA_RECORDADO, A.ATIPICO " & _
-                         " FROM T_ALIMENTACAO A, T_PREPARACAO P, T_ALIMENTO AL, T_TIPOUNIDADE TU, T_ALUNO ALU " & _
-                         " WHERE AL.ID = A.ALIMENTO_ID AND P.ID = A.PREPARACAO_ID AND TU.ID = A.TIPO_UNIDADE_ID " & _
+                         " FROM T_ALIMENTACAO A LEFT JOIN T_PREPARACAO P ON P.ID = A.PREPARACAO_ID LEFT JOIN T_TIPOUNIDADE TU ON TU.ID = A.TIPO_UNIDADE_ID, T_ALIMENTO AL, T_ALUNO ALU " & _
+                         " WHERE AL.ID = A.ALIMENTO_ID " & _
                          " AND ALU.ID_ALUNO = A.ENTREVISTADO_ID " & _
                          " order by ALU.ID_ALUNO, ALU.NOME, A.ID, AL.NOME, P.NOME, A.HORA ")
                 .Open()
@@ -473,7 +476,12 @@ Partial Public Class frmPrincipal
             sw.Dispose()
 
         Catch ex As Exception
-            Main.Msg.msgErro("O arquivo deve estar aberto. Você deve fechar o arquivo antes de gerar outro arquivo!")
+            If sw Is Nothing Then
+                Main.Msg.msgErro("O arquivo deve estar aberto. Você deve fechar o arquivo antes de gerar outro arquivo!")
+            Else
+                sw.Close()
+                Main.Msg.msgErro("Erro: " & ex.Message)
+            End If
         End Try
 
     End Sub

@@ -109,6 +109,10 @@ Partial Public Class frmPrincipal
             With queryAluno
                 .SQL_Clear()
                 .SQL_Add("  SELECT ID_ALUNO, NOME, SEXO, DT_NASC  FROM T_ALUNO ")
+                ' Only the pupils of the chosen school, as sqlTurma lists only its classes.
+                .SQL_Add(" WHERE ID_ESCOLA = @ID_ESCOLA ")
+                .Parameters_Clear()
+                .Parameter_Add("@ID_ESCOLA", If(txtCodEscola.Text <> "", CInt(txtCodEscola.Text), 0))
                 .SQL_Add(" order by NOME ")
                 .Open()
                 cmbAluno.Items.Clear()

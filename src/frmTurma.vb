@@ -26,8 +26,8 @@ Public Class frmTurma
     End Sub
     Private Sub frmCadastroAgenda_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
-            ' True only while the first load runs; the empty Catch leaves it True if FazerGrid or
-            ' CarregaSQLS throws.
+            ' True only while the first load runs; it stays True, with the error shown, if FazerGrid
+            ' or CarregaSQLS throws.
             ExecutaNaprimeiraVez = True
 
             'carrega grid
@@ -36,6 +36,7 @@ Public Class frmTurma
 
             ExecutaNaprimeiraVez = False
         Catch ex As Exception
+            Main.Msg.msgErro("Erro: load!")
         End Try
     End Sub
     Private Sub sqlEscola()
@@ -116,7 +117,7 @@ Public Class frmTurma
         Me.nPesquisa = New cPesquisa
 
         '*Filtro Fixo para a consulta acompanha no campo a palavra AND
-        nPesquisa.pFiltros = " (1 = 1) "
+        nPesquisa.pFiltros = " (T_TURMA.ID_ESCOLA = T_ESCOLAS.ID_ESCOLA) "
         nPesquisa.pTabelas = " T_TURMA, T_ESCOLAS "
         nPesquisa.pColunas = "T_TURMA.ID_TURMA"
         nPesquisa.pColunas = "T_TURMA.NOME_TURMA"
@@ -402,7 +403,7 @@ Public Class frmTurma
         ' An SQL passed in through mFiltro.nSQLbutao replaces the default join of T_TURMA with
         ' T_ESCOLAS.
         If mFiltro.nSQLbutao = "" Then
-            Me.nGrid.TempSQL = "  SELECT T_TURMA.ID_TURMA, T_TURMA.ID_ESCOLA, T_TURMA.NOME_TURMA " & _
+            Me.nGrid.TempSQL = "  SELECT T_TURMA.ID_TURMA, T_TURMA.ID_ESCOLA, T_TURMA.NOME_TURMA, T_ESCOLAS.NOME_ESCOLA " & _
                             " FROM T_TURMA, T_ESCOLAS WHERE T_TURMA.ID_ESCOLA = T_ESCOLAS.ID_ESCOLA  "
 
         Else

@@ -11,11 +11,19 @@ Public Class AlimentosTests
         Roteiro.BancoNovo()
     End Sub
 
-    ''' <summary>Tab 0 → 1 (first pupil, ANA CLARA SOUZA) → 2; responder answers the five questions first.</summary>
+    ''' <summary>School 1, tab 0 → 1 (its first pupil, ANA CLARA SOUZA) → 2; responder answers the five questions first.</summary>
     Private Shared Sub AteAlimentos(ByVal p As frmPrincipal, ByVal responder As Boolean)
+        p.txtCodEscola.Text = "1"
         p.btnProximo.PerformClick()
         If responder Then Roteiro.Responde(p)
         p.btnProximo.PerformClick()
+    End Sub
+
+    ''' <summary>On tab 2, TAPIOCA (not in the base) saved, which opens frmInserirNovo.</summary>
+    Private Shared Sub AteInserirNovo(ByVal p As frmPrincipal)
+        AteAlimentos(p, True)
+        p.txtAlimentacao.Text = "TAPIOCA"
+        p.btnSalvaAlimento.PerformClick()
     End Sub
 
     ''' <summary>Types the text and takes the first food listed, as Enter on cmbAlimento does.</summary>
@@ -46,8 +54,9 @@ Public Class AlimentosTests
     ''' <summary>The rows of a query, each with its columns joined by "|".</summary>
     ''' <summary>
     ''' J5: picking a food fills its lists (additions 2–5 enabled by the number of additions), and
-    ''' what is set is saved and listed. The answers are coded as DoInsertAlimento does: question 5
-    ''' unanswered (4 is "não") as 2, frequency 4 for rb3 and for none, atypical day Sim 1 / Não 2.
+    ''' what is set is saved and listed; a food with no unit is refused until one is chosen. The
+    ''' answers are coded as DoInsertAlimento does: question 5 unanswered (4 is "não") as 2,
+    ''' frequency 4 for rb3 and for none, atypical day Sim 1 / Não 2.
     ''' </summary>
     <Fact>
     Public Sub Alimento_escolhido_preenche_as_listas_e_salvo_aparece_na_grade_com_as_respostas()
@@ -55,6 +64,7 @@ Public Class AlimentosTests
         Dim r As New Roteiro
         r.Passo(Sub(f)
                     Dim p As frmPrincipal = CType(f, frmPrincipal)
+                    p.txtCodEscola.Text = "1"
                     p.btnProximo.PerformClick()
                     Roteiro.Responde(p)
                     p.rb3.Checked = True
@@ -83,16 +93,19 @@ Public Class AlimentosTests
                     p.rb3.Checked = False
                     p.rbNaoRecodatorio.Checked = True
                     p.btnSalvaAlimento.PerformClick()
+                    Assert.Equal("LEITE INTEGRAL", p.txtAlimentacao.Text)
+                    p.cmbUnidade.SelectedIndex = 1
+                    p.btnSalvaAlimento.PerformClick()
                     Assert.Equal({"1|PÃO FRANCÊS|ASSADO|8|EM CASA", "2|LEITE INTEGRAL||8|EM CASA"}, Grade(p))
                     p.Close()
                 End Sub)
         r.Executar(AddressOf Main.main)
 
-        Assert.Equal({"Salvo com Sucesso!", "Salvo com Sucesso!"}, r.Mensagens)
+        Assert.Equal({"Salvo com Sucesso!", "Unidade deve ser preenchida!", "Salvo com Sucesso!"}, r.Mensagens)
         Dim datas As String = Today.ToString("dd\/MM\/yyyy") & "|" & ontem.ToString("dd\/MM\/yyyy")
         Dim respostas As String = "1|1|1|1|1|1|1|1|1|2|2|2|2|2|2|2"
         Assert.Equal({"1|3|8|2|3|3|8|2|3|0|0|0|0|" & datas & "|1|4|" & respostas,
-                      "1|4|8|2|3|0|0|2|0|0|0|0|0|" & datas & "|2|4|" & respostas},
+                      "1|4|8|2|3|0|5|2|0|0|0|0|0|" & datas & "|2|4|" & respostas},
                      Roteiro.Tabela("SELECT ENTREVISTADO_ID, ALIMENTO_ID, HORA, LOCAL_ID, OCASIAO_ID, PREPARACAO_ID, TIPO_UNIDADE_ID, QUANTIDADE, " &
                             "ADICAO_ID, ADICAO_ID_2, ADICAO_ID_3, ADICAO_ID_4, ADICAO_ID_5, DATA, DIA_RECORDADO, ATIPICO, UTILIZA_FREQUENTEMENTE, " &
                             "HABITO, UTILIZOU_1, UTILIZOU_2, UTILIZOU_3, UTILIZOU_4, UTILIZOU_5, UTILIZOU_6, UTILIZOU_7, UTILIZOU_8, FAZ_DIETA, " &
@@ -110,9 +123,7 @@ Public Class AlimentosTests
         Dim r As New Roteiro
         r.Passo(Sub(f)
                     Dim p As frmPrincipal = CType(f, frmPrincipal)
-                    AteAlimentos(p, True)
-                    p.txtAlimentacao.Text = "TAPIOCA"
-                    p.btnSalvaAlimento.PerformClick()
+                    AteInserirNovo(p)
                     Assert.Equal("", p.txtAlimentacao.Text)
                     p.Close()
                 End Sub)
@@ -148,9 +159,30 @@ Public Class AlimentosTests
         Assert.Equal({"1", "2", "3"}, Roteiro.Tabela("SELECT TIPO_UNIDADE_ID FROM T_ALIMENTO_TIPOUNIDADE WHERE ALIMENTO_ID = @p0 ORDER BY 1", 15))
     End Sub
 
+    ''' <summary>J6 when a unit link can't be written (its table is away): the food is not kept and the failure is told.</summary>
+    <Fact>
+    Public Sub Alimento_fora_da_base_cuja_ligacao_falha_nao_fica_gravado()
+        Roteiro.Executa("ALTER TABLE T_ALIMENTO_TIPOUNIDADE RENAME TO T_FORA")
+        Dim r As New Roteiro
+        r.Passo(Sub(f)
+                    AteInserirNovo(CType(f, frmPrincipal))
+                    f.Close()
+                End Sub)
+        r.Passo(Sub(f)
+                    Dim n As frmInserirNovo = CType(f, frmInserirNovo)
+                    n.pnlPreparo.Controls.OfType(Of CheckBox)().First().Checked = True
+                    n.cb1.Checked = True
+                    n.btnSalvaAlimento.PerformClick()
+                End Sub)
+        r.Executar(AddressOf Main.main)
+        Assert.Equal("Erro: Operação não realizada", r.Mensagens.Last())
+        Assert.Empty(Roteiro.Tabela("SELECT ID FROM T_ALIMENTO WHERE ID = @p0 UNION ALL SELECT ALIMENTO_ID FROM T_ALIMENTO_PREPARACAO WHERE ALIMENTO_ID = @p0", 15))
+    End Sub
+
     ''' <summary>
     ''' J7: only a food added as new (CODALIMENTO 1) shows btnExcluirAlimentonovo; deleting it takes
-    ''' its records of every pupil and its links, and leaves the other records.
+    ''' its records of every pupil and its links, and leaves the other records. While one of the
+    ''' four deletes fails (its table is away) the delete is refused and nothing is taken.
     ''' </summary>
     <Fact>
     Public Sub Alimento_incluido_como_novo_e_excluido_com_seus_registros_e_ligacoes()
@@ -166,6 +198,12 @@ Public Class AlimentosTests
                     Assert.False(p.btnExcluirAlimentonovo.Visible)
                     Escolhe(p, "TAP")
                     Assert.True(p.btnExcluirAlimentonovo.Visible)
+                    Roteiro.Executa("ALTER TABLE T_ALIMENTO_TIPOUNIDADE RENAME TO T_FORA")
+                    p.btnExcluirAlimentonovo.PerformClick()
+                    Assert.Equal(5, Roteiro.Tabela("SELECT ID FROM T_ALIMENTACAO UNION ALL SELECT ID FROM T_ALIMENTO WHERE ID = @p0 " &
+                                                   "UNION ALL SELECT ALIMENTO_ID FROM T_ALIMENTO_PREPARACAO WHERE ALIMENTO_ID = @p0", 15).Length)
+                    Roteiro.Executa("ALTER TABLE T_FORA RENAME TO T_ALIMENTO_TIPOUNIDADE")
+                    Escolhe(p, "TAP")
                     p.btnExcluirAlimentonovo.PerformClick()
                     Assert.False(p.btnExcluirAlimentonovo.Visible)
                     Assert.Equal({"3|ARROZ BRANCO|COZIDO|12|EM CASA"}, Grade(p))
@@ -173,7 +211,7 @@ Public Class AlimentosTests
                 End Sub)
         r.Executar(AddressOf Main.main)
 
-        Assert.Equal({"Deseja excluir esse?", "Excluído com Sucesso!"}, r.Mensagens)
+        Assert.Equal({"Deseja excluir esse?", "Erro: Delete!", "Erro: Operação não realizada", "Deseja excluir esse?", "Excluído com Sucesso!"}, r.Mensagens)
         Assert.Empty(Roteiro.Tabela("SELECT ID FROM T_ALIMENTO WHERE ID = @p0 UNION ALL SELECT ALIMENTO_ID FROM T_ALIMENTO_PREPARACAO WHERE ALIMENTO_ID = @p0 " &
                                     "UNION ALL SELECT ALIMENTO_ID FROM T_ALIMENTO_TIPOUNIDADE WHERE ALIMENTO_ID = @p0", 15))
         Assert.Equal({"3"}, Roteiro.Tabela("SELECT ID FROM T_ALIMENTACAO"))
@@ -209,6 +247,7 @@ Public Class AlimentosTests
                     p.btnAnterior.PerformClick()
                     Assert.Equal(1, p.TabControl1.SelectedIndex)
                     p.btnProximo.PerformClick()
+                    p.cmbUnidade.SelectedIndex = 1
                     p.btnSalvaAlimento.PerformClick()
                     Assert.Equal({"4|BANANA PRATA||1|NA RUA"}, Grade(p))
                     p.btnAnterior.PerformClick()

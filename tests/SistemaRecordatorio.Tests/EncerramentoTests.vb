@@ -17,8 +17,8 @@ Public Class EncerramentoTests
     End Function
 
     ''' <summary>
-    ''' J10: pupil 1 chosen on tab 1 and reviewed; a food with no preparation leaves the recall
-    ''' incomplete until it is deleted from the review grid.
+    ''' J10: pupil 1 chosen on tab 1 and reviewed; a food with no preparation (0, which this base
+    ''' has no row for) is listed and leaves the recall incomplete until it is deleted from the review grid.
     ''' </summary>
     <Fact>
     Public Sub Revisao_pinta_incompleto_de_salmao_e_so_libera_a_aba_4_depois_de_apagado_com_os_avisos()
@@ -27,9 +27,11 @@ Public Class EncerramentoTests
         Roteiro.Registra(1, 3, 9, 0, 7)     ' pão with no preparation: incomplete
         Roteiro.Registra(1, 4, 8, 5, 5)     ' leite
         Roteiro.Registra(2, 6, 10, 6, 7)    ' another pupil's food
+        Roteiro.Executa("DELETE FROM T_PREPARACAO WHERE ID = @p0", 0)
         Dim r As New Roteiro
         r.Passo(Sub(f)
                     Dim p As frmPrincipal = CType(f, frmPrincipal)
+                    p.txtCodEscola.Text = "1"
                     p.btnProximo.PerformClick()
                     p.txtCodAluno.Text = "1"
                     p.btnProximo.PerformClick()
@@ -52,8 +54,8 @@ Public Class EncerramentoTests
     End Sub
 
     ''' <summary>
-    ''' J12 counts every pupil in T_ALIMENTACAO; J14 leaves out a record whose preparation has no row
-    ''' and turns a comma inside a value into a period.
+    ''' J12 counts every pupil in T_ALIMENTACAO; J14 writes a record whose preparation has no row
+    ''' with that name empty and turns a comma inside a value into a period.
     ''' </summary>
     <Fact>
     Public Sub Encerramento_conta_os_alunos_e_descarga_grava_o_csv_das_refeicoes_completas()
@@ -79,7 +81,8 @@ Public Class EncerramentoTests
             "codigo,nome do aluno,sexo,data de nascimento,alimento,codigo do alimento (POF),preparacao,codigo preparacao,horario,ocasiao de consumo, local,unidade,codigo unidade,quantidade,novo (s/n),utiliza_frequentemente,utiliza, habito, utilizou_1, utilizou_2, utilizou_3,utilizou_4, utilizou_5, utilizou_6, utilizou_7, utilizou_8, faz_dieta, dieta_para_1, dieta_para_2, dieta_para_3, dieta_para_4, dieta_para_5, dieta_para_6, adicao_id, adicao_id_2, adicao_id_3, adicao_id_4, adicao_id_5, dia_recordado, atipico",
             "1,ANA CLARA SOUZA,F,2011-03-05,ARROZ BRANCO,6300001,COZIDO,1,12,CAFE DA MANHA,EM CASA,COLHER DE SOPA,1,1,N" & respostas,
             "1,ANA CLARA SOUZA,F,2011-03-05,CAFÉ,6300005,NÃO SE APLICA,5,7,CAFE DA MANHA,EM CASA,XÍCARA,4,1.5,N" & respostas,
-            "2,BRUNO LIMA,M,2010-11-21,FRANGO,6300008,FRITO,2,13,CAFE DA MANHA,EM CASA,FATIA,10,1,N" & respostas
+            "2,BRUNO LIMA,M,2010-11-21,FRANGO,6300008,FRITO,2,13,CAFE DA MANHA,EM CASA,FATIA,10,1,N" & respostas,
+            "3,CARLA MENDES,F,2011-07-14,BANANA PRATA,6300006,,77,10,CAFE DA MANHA,EM CASA,UNIDADE PEQUENA,7,1,N" & respostas
         }, IO.File.ReadAllLines(Arquivo("resultado.csv")))
         Assert.Equal({"O arquivo será gravado no diretório: " & cBancoDados.DiretorioAplicacao & "\resultado.csv"}, r.Mensagens)
     End Sub
@@ -159,6 +162,24 @@ Public Class EncerramentoTests
         Assert.Equal({"Deseja encerrar Coleta?", "Erro: gera!", "Encerramento NÃO realizado!", "Deseja encerrar Coleta?", "Encerramento da coleta realizado com sucesso!"}, r.Mensagens)
         Assert.Equal({"1 1", "2 1"}, Valores(Descarga(), "T_ALIMENTACAO", "ENTREVISTADO_ID", "ALIMENTO_ID"))
         Assert.Empty(Roteiro.Tabela("SELECT ID FROM T_ALIMENTACAO"))
+    End Sub
+
+    ''' <summary>J13 when an export query fails (its table is away): the close is refused, writes nothing and keeps the records.</summary>
+    <Fact>
+    Public Sub Encerrar_com_consulta_que_falha_nao_grava_nem_apaga()
+        Roteiro.Registra(1, 1, 12, 1, 1)
+        Roteiro.Executa("ALTER TABLE T_ALIMENTO_PREPARACAO RENAME TO T_FORA")
+        Dim r As New Roteiro
+        r.Passo(Sub(f)
+                    Dim p As frmPrincipal = CType(f, frmPrincipal)
+                    p.TabControl1.SelectedIndex = 4
+                    p.btnEncerrar.PerformClick()
+                    p.btnSair.PerformClick()
+                End Sub)
+        r.Executar(AddressOf Main.main)
+        Assert.Equal({"Erro: gera!", "Encerramento NÃO realizado!"}, r.Mensagens.Skip(r.Mensagens.Count - 2))
+        Assert.False(IO.File.Exists(IO.Path.Combine(Arquivo("Descarga"), "dsRecordatorio.XML")))
+        Assert.Single(Roteiro.Tabela("SELECT ID FROM T_ALIMENTACAO"))
     End Sub
 
 End Class

@@ -17,6 +17,7 @@ Public Class MedidaTests
         Dim r As New Roteiro
         r.Passo(Sub(f)
                     Dim p As frmPrincipal = CType(f, frmPrincipal)
+                    p.txtCodEscola.Text = "1"
                     p.btnProximo.PerformClick()
                     p.txtCodAluno.Text = "1"
                     p.btnProximo.PerformClick()

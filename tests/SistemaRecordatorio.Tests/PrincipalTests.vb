@@ -64,11 +64,14 @@ Public Class PrincipalTests
         r.Passo(Sub(f)
                     Dim p As frmPrincipal = CType(f, frmPrincipal)
                     p.btnProximo.PerformClick()
+                    Assert.Equal({"CARLA MENDES", "DANIEL ROCHA"}, Itens(p.cmbAluno))
                     p.txtCodAluno.Text = "3"
                     Assert.Equal("CARLA MENDES", p.cmbAluno.Text)
                     Assert.Equal("3", mFiltro.NumeroAlunoAtual)
                     Assert.All({p.rb0, p.rb0_2, p.rb0_3_G1, p.rb0_3_G8, p.rb0_4, p.rb0_5_G1, p.rb0_5_G6}, Sub(rb) Assert.True(rb.Checked))
+                    p.txtCodEscola.Text = "1"
                     p.cmbTurma.SelectedIndex = 1
+                    Assert.Equal({"ANA CLARA SOUZA", "BRUNO LIMA"}, Itens(p.cmbAluno))
                     Assert.Equal("1", p.txtCodAluno.Text)
                     Assert.False(p.rb0.Checked Or p.rb0_4.Checked)
                     p.cmbAluno.SelectedIndex = p.cmbAluno.FindStringExact("BRUNO LIMA")

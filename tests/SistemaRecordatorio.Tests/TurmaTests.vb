@@ -38,6 +38,7 @@ Public Class TurmaTests
         Dim r As New Roteiro
         r.Passo(Sub(f)
                     Dim t As frmTurma = CType(f, frmTurma)
+                    Assert.Equal("ESCOLA ESTADUAL CASTRO ALVES", Roteiro.Linhas(t.gridOpcao).Single(Function(l) CStr(l.Cells("ID_TURMA").Value) = "12").Cells("NOME_ESCOLA").Value)
                     Roteiro.Escolhe(t.gridOpcao, "ID_TURMA", "12")
                     t.txtNome.Text = "8º ANO C"
                     t.btnSalvar.PerformClick()
@@ -75,8 +76,7 @@ Public Class TurmaTests
         r.Passo(Sub(f)
                     Dim t As frmTurma = CType(f, frmTurma)
                     t.btnPesquisar.PerformClick()
-                    Assert.NotEmpty(Roteiro.Linhas(t.gridOpcao))
-                    Assert.All(Roteiro.Linhas(t.gridOpcao), Sub(l) Assert.Equal("8º ANO B", l.Cells("NOME_TURMA").Value))
+                    Assert.Equal({"8º ANO B ESCOLA ESTADUAL CASTRO ALVES"}, Roteiro.Linhas(t.gridOpcao).Select(Function(l) l.Cells("NOME_TURMA").Value & " " & l.Cells("NOME_ESCOLA").Value))
                     t.Close()
                 End Sub)
         r.Passo(Sub(f)
@@ -84,6 +84,7 @@ Public Class TurmaTests
                     ' Each field of the dialog has a combo and a text box tagged with its index; NOME is 1.
                     Dim campos = dialogo.pnlPesquisa.Controls.Cast(Of Control)().Where(Function(c) CStr(c.Tag) = "1")
                     Dim opcao As ComboBox = campos.OfType(Of ComboBox)().Single()
+                    opcao.Text = "com"
                     opcao.SelectedIndex = opcao.FindStringExact("começa com")
                     campos.OfType(Of TextBox)().Single().Text = "8"
                     dialogo.btnConfirmar.PerformClick()
