@@ -61,20 +61,20 @@ Module mPesquisa
 
     Public Structure sLabel 'label
         Public LeftLabel As Integer
-        Public HeitghLabel As Integer
-        Public WithLabel As Integer
+        Public HeightLabel As Integer
+        Public WidthLabel As Integer
     End Structure
 
     Public Structure sTextBox 'text
         Public LeftTextBox As Integer
-        Public HeitghTextBox As Integer
-        Public WithTextBox As Integer
+        Public HeightTextBox As Integer
+        Public WidthTextBox As Integer
     End Structure
 
     Public Structure sComboBox 'ComboBOX
         Public LeftComboBox As Integer
-        Public HeitghComboBox As Integer
-        Public WithComboBox As Integer
+        Public HeightComboBox As Integer
+        Public WidthComboBox As Integer
     End Structure
 End Module
 #End Region

@@ -65,7 +65,7 @@ Namespace Global.cBancoDados
         End Property
 
         Private Shared Sub ExecutaScript(ByVal arquivo As String)
-            StartTransacton()
+            StartTransaction()
             Try
                 For Each instrucao As String In IO.File.ReadAllText(arquivo).Split(";"c)
                     If instrucao.Trim() <> "" Then
@@ -81,7 +81,7 @@ Namespace Global.cBancoDados
             End Try
         End Sub
 
-        Public Shared Sub StartTransacton()
+        Public Shared Sub StartTransaction()
             oTransacao = oConexao.BeginTransaction()
         End Sub
 

@@ -139,18 +139,18 @@ Public Class cPesquisa
     End Sub
     Private Structure sLabel
         Dim LeftLabel As Integer
-        Dim HeitghLabel As Integer
-        Dim WithLabel As Integer
+        Dim HeightLabel As Integer
+        Dim WidthLabel As Integer
     End Structure
     Private Structure sTextBox
         Dim LeftTextBox As Integer
-        Dim HeitghTextBox As Integer
-        Dim WithTextBox As Integer
+        Dim HeightTextBox As Integer
+        Dim WidthTextBox As Integer
     End Structure
     Private Structure sComboBox
         Dim LeftComboBox As Integer
-        Dim HeitghComboBox As Integer
-        Dim WithComboBox As Integer
+        Dim HeightComboBox As Integer
+        Dim WidthComboBox As Integer
     End Structure
     Protected Sub CriacaoDinamica(ByVal ni As Integer, ByVal nlado As Boolean)
         Dim oLabel As sLabel
@@ -164,29 +164,29 @@ Public Class cPesquisa
             pValorPulo = pValorPulo - 25 - 40
         End If
 
-        oComboBox.HeitghComboBox = 20
-        oComboBox.WithComboBox = 150
+        oComboBox.HeightComboBox = 20
+        oComboBox.WidthComboBox = 150
         'posição do Label
         If nlado <> True Then
             oLabel.LeftLabel = 10
         Else
             oLabel.LeftLabel = 310
         End If
-        oLabel.HeitghLabel = 20
-        oLabel.WithLabel = 140
+        oLabel.HeightLabel = 20
+        oLabel.WidthLabel = 140
         'posição do TextBox
         If nlado <> True Then
             oTextBox.LeftTextBox = 10
         Else
             oTextBox.LeftTextBox = 310
         End If
-        oTextBox.HeitghTextBox = 20
-        oTextBox.WithTextBox = ftamanho(ni).GetHashCode()
+        oTextBox.HeightTextBox = 20
+        oTextBox.WidthTextBox = ftamanho(ni).GetHashCode()
         criacaoPanel(nlado)
-        criacaoLabel(fTop, oLabel.LeftLabel, oLabel.HeitghLabel, oLabel.WithLabel, fdescricaoCampo(ni).ToString)
-        criacaoComboBox(fTop, oComboBox.LeftComboBox, oComboBox.HeitghComboBox, oComboBox.WithComboBox, ni)
+        criacaoLabel(fTop, oLabel.LeftLabel, oLabel.HeightLabel, oLabel.WidthLabel, fdescricaoCampo(ni).ToString)
+        criacaoComboBox(fTop, oComboBox.LeftComboBox, oComboBox.HeightComboBox, oComboBox.WidthComboBox, ni)
         pValorPulo = pValorPulo + 25
-        criacaoTextBox(fTop, oTextBox.LeftTextBox, oTextBox.HeitghTextBox, oTextBox.WithTextBox, ni)
+        criacaoTextBox(fTop, oTextBox.LeftTextBox, oTextBox.HeightTextBox, oTextBox.WidthTextBox, ni)
         pValorPulo = pValorPulo + 40
         myPanel.SendToBack()
 

@@ -234,7 +234,7 @@ Public Class cXML
     ''' NomeArquivo is appended with no separator, so it must carry its own leading backslash.
     ''' Returns False while the file still exists.
     ''' </summary>
-    Public Function verifiacaBaixa(ByVal NomeArquivo As String) As Boolean
+    Public Function verificaBaixa(ByVal NomeArquivo As String) As Boolean
         If System.IO.File.Exists(mXML.appPathCompleto & NomeArquivo) Then
             LblStatus.Text = "CARGA NÃO REALIZADA"
             MsgBox("Não é possível encerrar a coleta pois existem arquivos no Pocket a serem descarregados no servidor.", vbCritical, "SNIPC")
@@ -244,7 +244,7 @@ Public Class cXML
         End If
     End Function
 
-    Public Function verifiacaGera(ByVal NomeArquivo As String) As Boolean
+    Public Function verificaGera(ByVal NomeArquivo As String) As Boolean
         If System.IO.File.Exists(mXML.appPathCompleto & NomeArquivo) Then
             LblStatus.Text = "DESCARGA NÃO REALIZADA"
             MsgBox("Não é possível encerrar a coleta pois existem arquivos no Pocket a serem descarregados no servidor.", vbCritical, "SNIPC")

@@ -19,7 +19,7 @@ Public Class frmCadastro
     ''' <summary>
     ''' Selects the combo's item (cNumeroDescricao3) whose numero is id.
     ''' </summary>
-    Protected Sub LocaliszarNaCOMBODescricao3(ByVal id As Integer, ByVal combo As ComboBox)
+    Protected Sub LocalizarNaComboDescricao3(ByVal id As Integer, ByVal combo As ComboBox)
         For Each item As cNumeroDescricao3 In combo.Items
             If CStr(item.numero) = CStr(id) Then
                 combo.SelectedItem = item
@@ -39,7 +39,7 @@ Public Class frmCadastro
     Protected Overridable Sub Pesquisa()
     End Sub
 
-    Protected Overridable Sub PreecherSQL()
+    Protected Overridable Sub PreencherSQL()
     End Sub
 
     ''' <summary>Prepares pQueryInsert, which the base then runs.</summary>
@@ -81,7 +81,7 @@ Public Class frmCadastro
             Exit Sub
         End If
         Try
-            cBancoDados.TDatabase.StartTransacton()
+            cBancoDados.TDatabase.StartTransaction()
             If acao = eAcao.ALTERAR Then DoDelete()
             DoInsert("")
             pQueryInsert.ExecSQL()
@@ -101,7 +101,7 @@ Public Class frmCadastro
     Private Sub btnExcluir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExcluir.Click
         If Not Main.Msg.msgConfirma(mMensagem.cMSG_05, False) Then Exit Sub
         Try
-            cBancoDados.TDatabase.StartTransacton()
+            cBancoDados.TDatabase.StartTransaction()
             DoDelete()
             cBancoDados.TDatabase.Commit()
             Atualiza()

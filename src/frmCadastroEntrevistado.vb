@@ -54,7 +54,7 @@ Public Class frmCadastroEntrevistado
                 If Date.TryParseExact(.Cells("DT_NASC").Value & "", cFormatoData, Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, nData) Then
                     Me.dtpNascimento.Value = nData
                 End If
-                LocaliszarNaCOMBODescricao3(CInt(.Cells("ID_ESCOLA").Value), cmbEscola)
+                LocalizarNaComboDescricao3(CInt(.Cells("ID_ESCOLA").Value), cmbEscola)
             End With
         End If
     End Sub

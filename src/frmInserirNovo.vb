@@ -38,31 +38,31 @@ Public Class frmInserirNovo
             ' group keeps its trailing space ("3 - ..." gives "3 "), while a two-digit group fills
             ' both characters. Groups 10 and 99 share cb10's colour, any other value takes cb12's,
             ' and an empty text keeps the default colour.
-            Dim vMencor As String = Mid(nText, 1, 2)
-            If vMencor = "" Then
-            ElseIf vMencor = "1 " Then
+            Dim vGrupo As String = Mid(nText, 1, 2)
+            If vGrupo = "" Then
+            ElseIf vGrupo = "1 " Then
                 myCheck.BackColor = cb1.BackColor
-            ElseIf vMencor = "2 " Then
+            ElseIf vGrupo = "2 " Then
                 myCheck.BackColor = cb2.BackColor
-            ElseIf vMencor = "3 " Then
+            ElseIf vGrupo = "3 " Then
                 myCheck.BackColor = cb3.BackColor
-            ElseIf vMencor = "4 " Then
+            ElseIf vGrupo = "4 " Then
                 myCheck.BackColor = cb4.BackColor
-            ElseIf vMencor = "5 " Then
+            ElseIf vGrupo = "5 " Then
                 myCheck.BackColor = cb5.BackColor
-            ElseIf vMencor = "6 " Then
+            ElseIf vGrupo = "6 " Then
                 myCheck.BackColor = cb6.BackColor
-            ElseIf vMencor = "7 " Then
+            ElseIf vGrupo = "7 " Then
                 myCheck.BackColor = cb7.BackColor
-            ElseIf vMencor = "8 " Then
+            ElseIf vGrupo = "8 " Then
                 myCheck.BackColor = cb8.BackColor
-            ElseIf vMencor = "9 " Then
+            ElseIf vGrupo = "9 " Then
                 myCheck.BackColor = cb9.BackColor
-            ElseIf vMencor = "10" Or vMencor = "99" Then
+            ElseIf vGrupo = "10" Or vGrupo = "99" Then
                 myCheck.BackColor = cb10.BackColor
-            ElseIf vMencor = "11" Then
+            ElseIf vGrupo = "11" Then
                 myCheck.BackColor = cb11.BackColor
-            ElseIf vMencor = "12" Then
+            ElseIf vGrupo = "12" Then
                 myCheck.BackColor = cb12.BackColor
             Else
                 myCheck.BackColor = cb12.BackColor
@@ -208,18 +208,18 @@ Public Class frmInserirNovo
 
     Private Sub cb1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cb4.CheckedChanged, cb8.CheckedChanged, cb7.CheckedChanged, cb6.CheckedChanged, cb5.CheckedChanged, cb10.CheckedChanged, cb11.CheckedChanged, cb12.CheckedChanged, cb2.CheckedChanged, cb3.CheckedChanged, cb9.CheckedChanged, cb1.CheckedChanged
         Try
-            Dim vTag As String = "1", vId As Integer, vMiga As String
+            Dim vTag As String = "1", vId As Integer, vGrupo As String
             For vObj As Integer = 0 To pnlMedida.Controls.Count - 1
                 If TypeOf (pnlMedida.Controls(vObj)) Is CheckBox Then
                     ' Group boxes carry Tags "01" to "12" and "99", so the group prefix of each
                     ' measure is trimmed and zero-padded to match. For example, "3 - NAME" gives
                     ' "3 ", then "3", then "03", which equals cb3's Tag. cb10's Tag is "99", so
                     ' cb10 reaches group 99 measures.
-                    vMiga = Trim(Mid(DirectCast(pnlMedida.Controls(vObj), CheckBox).Text, 1, 2))
-                    If vMiga.Length = 1 Then
-                        vMiga = "0" + vMiga
+                    vGrupo = Trim(Mid(DirectCast(pnlMedida.Controls(vObj), CheckBox).Text, 1, 2))
+                    If vGrupo.Length = 1 Then
+                        vGrupo = "0" + vGrupo
                     End If
-                    If vMiga = DirectCast(sender, CheckBox).Tag Then
+                    If vGrupo = DirectCast(sender, CheckBox).Tag Then
                         ' vId is the group as a number, so "3 " and "03" both become 3. Group 99
                         ' follows cb10.
                         vId = CInt(Mid(DirectCast(pnlMedida.Controls(vObj), CheckBox).Text, 1, 2))
@@ -346,7 +346,7 @@ Public Class frmInserirNovo
             ' The food row and both sets of link rows commit or roll back together. insereAlimento
             ' must run first because it sets CodAlimentoNovo, which the link rows use as
             ' ALIMENTO_ID.
-            TDatabase.StartTransacton()
+            TDatabase.StartTransaction()
             insereAlimento()
             SalvarPreparacao()
             SalvarTipoUnidade()

@@ -98,7 +98,7 @@ Public Class frmMedida
                 .Parameter_Add("@ADICAO_ID_5", Numero(cmbAdicao5))
                 .Parameter_Add("@ID", mFiltro.codAlimentacao)
             End With
-            TDatabase.StartTransacton()
+            TDatabase.StartTransaction()
             fQueryAltera.ExecSQL()
             TDatabase.Commit()
             Msg.msgInformation("Salvo com Sucesso!")

@@ -7,8 +7,8 @@ Partial Public Class frmPrincipal
     ''' Each combo has its own query object, so refilling one does not disturb another's result set.
     ''' </summary>
     Private queryPratoUnidade As New cBancoDados.TQuery
-    Private queryPratoOcasiao4 As New cBancoDados.TQuery
-    Private queryPratoOcasiao5 As New cBancoDados.TQuery
+    Private queryAdicao4 As New cBancoDados.TQuery
+    Private queryAdicao5 As New cBancoDados.TQuery
     ''' <summary>
     ''' One-shot flag read and cleared by cmbUnidade_SelectedIndexChanged.
     ''' </summary>
@@ -24,7 +24,7 @@ Partial Public Class frmPrincipal
         ' Any failure shows a message and returns, leaving the combo as far as it had been filled.
         Try
             Dim iAux As Integer = -1
-            With Me.queryPratoOcasiao4
+            With Me.queryAdicao4
                 .SQL_Clear()
                 ' DISTINCT collapses duplicate food/add-in links into one entry. The join with
                 ' T_ALIMENTO drops links whose food row does not exist.
@@ -62,7 +62,7 @@ Partial Public Class frmPrincipal
     Private Sub PreencheAdicao5(ByVal nID As Integer)
         Try
             Dim iAux As Integer = -1
-            With Me.queryPratoOcasiao5
+            With Me.queryAdicao5
                 .SQL_Clear()
                 .SQL_Add(" SELECT DISTINCT AD.ID, AD.NOME FROM T_ALIMENTO A, T_ALIMENTO_ADICAO ALIAD, T_ADICAO AD " & _
                          " WHERE A.ID = ALIAD.ALIMENTO_ID AND  AD.ID = ALIAD.ADICAO_ID AND " & _

@@ -183,7 +183,7 @@ Partial Public Class frmPrincipal
 
                     .Parameter_Add("@DIA_RECORDADO", mDate.ddmmyyyy(DateTimePicker1.Value))
 
-                    If rbSimRecodatorio.Checked Then
+                    If rbSimRecordatorio.Checked Then
                         .Parameter_Add("@ATIPICO", 1)
                     Else
                         .Parameter_Add("@ATIPICO", 2)
@@ -246,7 +246,7 @@ Partial Public Class frmPrincipal
                     ' This only fills pQueryDelete. The query runs inside the transaction that
                     ' follows, and the Catch rolls it back on failure.
                     DoDeleteAlimentoAdicionado()
-                    cBancoDados.TDatabase.StartTransacton()
+                    cBancoDados.TDatabase.StartTransaction()
                     pQueryDelete.ExecSQL()
                     cBancoDados.TDatabase.Commit()
                     PreencheGridAlimentosAdicionados()
@@ -290,7 +290,7 @@ Partial Public Class frmPrincipal
                 Try
                     If Msg.msgConfirma("Deseja deletar esse Alimento?", True) Then
                         DoDeleteAlimentoAdicionado()
-                        cBancoDados.TDatabase.StartTransacton()
+                        cBancoDados.TDatabase.StartTransaction()
                         pQueryDelete.ExecSQL()
                         cBancoDados.TDatabase.Commit()
                         preencherGridAlimentosRelacionados()
@@ -395,16 +395,16 @@ Partial Public Class frmPrincipal
         End Try
     End Sub
 
-    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEntrevistador.Click
+    Private Sub btnEntrevistador_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEntrevistador.Click
         Forms.AbreFormModal("frmCadastroEntrevistado")
     End Sub
 
     Private Sub pintaGrid()
         Try
             Dim i As Integer
-            Dim total As Integer
+            Dim ultimaHora As Integer
             ' 25 is a sentinel meaning "no hour seen yet". The first usable hour replaces it.
-            total = 25
+            ultimaHora = 25
             RecordatorioLiberado = True
             ' Both flags start True and turn False on any incomplete row. With zero rows they stay
             ' True, so the few-foods notice still appears for an empty grid.
@@ -435,24 +435,24 @@ Partial Public Class frmPrincipal
                     ' Column 5 is read as an hour of the day. An empty or "0" hour is skipped. A
                     ' NULL cell is read as empty through its formatted value.
                     If Trim(DataGridViewAlimentosRel.Item(5, i).FormattedValue) <> "" And Trim(DataGridViewAlimentosRel.Item(5, i).FormattedValue) <> "0" Then
-                        If total = 25 Then
-                            total = CInt(DataGridViewAlimentosRel.Item(5, i).Value)
+                        If ultimaHora = 25 Then
+                            ultimaHora = CInt(DataGridViewAlimentosRel.Item(5, i).Value)
                         Else
                             ' An hour earlier than the latest one kept is only checked for a gap
                             ' and does not replace it. For 8, 12, 10: 12-8=4 flags a gap, then
-                            ' 12-10=2 does not, and total stays 12.
-                            If total > CInt(DataGridViewAlimentosRel.Item(5, i).Value) Then
-                                If total - CInt(DataGridViewAlimentosRel.Item(5, i).Value) > 3 Then
+                            ' 12-10=2 does not, and ultimaHora stays 12.
+                            If ultimaHora > CInt(DataGridViewAlimentosRel.Item(5, i).Value) Then
+                                If ultimaHora - CInt(DataGridViewAlimentosRel.Item(5, i).Value) > 3 Then
                                     intervaloMaior = True
                                 End If
                             Else
                                 ' An hour equal to or later than the last one kept is checked and
                                 ' becomes the new reference. For 7 then 12: 12-7=5 > 3, so the
                                 ' long-gap warning is set.
-                                If CInt(DataGridViewAlimentosRel.Item(5, i).Value) - total > 3 Then
+                                If CInt(DataGridViewAlimentosRel.Item(5, i).Value) - ultimaHora > 3 Then
                                     intervaloMaior = True
                                 End If
-                                total = CInt(DataGridViewAlimentosRel.Item(5, i).Value)
+                                ultimaHora = CInt(DataGridViewAlimentosRel.Item(5, i).Value)
                             End If
                         End If
 

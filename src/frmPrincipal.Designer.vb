@@ -123,8 +123,8 @@ Partial Class frmPrincipal
         Me.DateTimePicker1 = New System.Windows.Forms.DateTimePicker
         Me.Label26 = New System.Windows.Forms.Label
         Me.GroupBox2 = New System.Windows.Forms.GroupBox
-        Me.rbSimRecodatorio = New System.Windows.Forms.RadioButton
-        Me.rbNaoRecodatorio = New System.Windows.Forms.RadioButton
+        Me.rbSimRecordatorio = New System.Windows.Forms.RadioButton
+        Me.rbNaoRecordatorio = New System.Windows.Forms.RadioButton
         Me.lblAlimento = New System.Windows.Forms.Label
         Me.txtAlimentacao = New System.Windows.Forms.TextBox
         Me.cmbAlimento = New System.Windows.Forms.ComboBox
@@ -1434,8 +1434,8 @@ Partial Class frmPrincipal
         '
         'GroupBox2
         '
-        Me.GroupBox2.Controls.Add(Me.rbSimRecodatorio)
-        Me.GroupBox2.Controls.Add(Me.rbNaoRecodatorio)
+        Me.GroupBox2.Controls.Add(Me.rbSimRecordatorio)
+        Me.GroupBox2.Controls.Add(Me.rbNaoRecordatorio)
         Me.GroupBox2.Location = New System.Drawing.Point(445, 3)
         Me.GroupBox2.Name = "GroupBox2"
         Me.GroupBox2.Size = New System.Drawing.Size(190, 40)
@@ -1443,27 +1443,27 @@ Partial Class frmPrincipal
         Me.GroupBox2.TabStop = False
         Me.GroupBox2.Text = ""
         '
-        'rbSimRecodatorio
+        'rbSimRecordatorio
         '
-        Me.rbSimRecodatorio.AutoSize = True
-        Me.rbSimRecodatorio.Location = New System.Drawing.Point(15, 14)
-        Me.rbSimRecodatorio.Name = "rbSimRecodatorio"
-        Me.rbSimRecodatorio.Size = New System.Drawing.Size(60, 20)
-        Me.rbSimRecodatorio.TabIndex = 0
-        Me.rbSimRecodatorio.TabStop = True
-        Me.rbSimRecodatorio.Text = "Sim"
-        Me.rbSimRecodatorio.UseVisualStyleBackColor = True
+        Me.rbSimRecordatorio.AutoSize = True
+        Me.rbSimRecordatorio.Location = New System.Drawing.Point(15, 14)
+        Me.rbSimRecordatorio.Name = "rbSimRecordatorio"
+        Me.rbSimRecordatorio.Size = New System.Drawing.Size(60, 20)
+        Me.rbSimRecordatorio.TabIndex = 0
+        Me.rbSimRecordatorio.TabStop = True
+        Me.rbSimRecordatorio.Text = "Sim"
+        Me.rbSimRecordatorio.UseVisualStyleBackColor = True
         '
-        'rbNaoRecodatorio
+        'rbNaoRecordatorio
         '
-        Me.rbNaoRecodatorio.AutoSize = True
-        Me.rbNaoRecodatorio.Location = New System.Drawing.Point(100, 14)
-        Me.rbNaoRecodatorio.Name = "rbNaoRecodatorio"
-        Me.rbNaoRecodatorio.Size = New System.Drawing.Size(60, 20)
-        Me.rbNaoRecodatorio.TabIndex = 1
-        Me.rbNaoRecodatorio.TabStop = True
-        Me.rbNaoRecodatorio.Text = "Não"
-        Me.rbNaoRecodatorio.UseVisualStyleBackColor = True
+        Me.rbNaoRecordatorio.AutoSize = True
+        Me.rbNaoRecordatorio.Location = New System.Drawing.Point(100, 14)
+        Me.rbNaoRecordatorio.Name = "rbNaoRecordatorio"
+        Me.rbNaoRecordatorio.Size = New System.Drawing.Size(60, 20)
+        Me.rbNaoRecordatorio.TabIndex = 1
+        Me.rbNaoRecordatorio.TabStop = True
+        Me.rbNaoRecordatorio.Text = "Não"
+        Me.rbNaoRecordatorio.UseVisualStyleBackColor = True
         '
         'lblAlimento
         '

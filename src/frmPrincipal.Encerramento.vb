@@ -8,9 +8,9 @@ Partial Public Class frmPrincipal
 #Region "Declaração de variaveis globais do Formulário "
 
     Const sucesso As Integer = 0
-    Private queryPratoOcasiao As New cBancoDados.TQuery
-    Private queryPratoOcasiao2 As New cBancoDados.TQuery
-    Private queryPratoOcasiao3 As New cBancoDados.TQuery
+    Private queryAdicao As New cBancoDados.TQuery
+    Private queryAdicao2 As New cBancoDados.TQuery
+    Private queryAdicao3 As New cBancoDados.TQuery
     Private pQueryInsert As New cBancoDados.TQuery
     Private pQueryDelete As New cBancoDados.TQuery
     Private codAlimento As String
@@ -30,7 +30,7 @@ Partial Public Class frmPrincipal
     Public Sub DoDeleteAlimentoInserido()
         Dim oQuery As cBancoDados.TQuery
         Try
-            cBancoDados.TDatabase.StartTransacton()
+            cBancoDados.TDatabase.StartTransaction()
             oQuery = New cBancoDados.TQuery
             With oQuery
                 ' A failure in any of the four deletes is reported here and passed on to the
@@ -104,7 +104,7 @@ Partial Public Class frmPrincipal
     ''' Runs the SQL text passed in and lists each row in cmbAlimento. nTEXT must return columns
     ''' named ID and NOME. With no rows the combo stays empty and nothing is selected.
     ''' </summary>
-    Private Sub sqlAliemto(ByVal nTEXT As String)
+    Private Sub sqlAlimento(ByVal nTEXT As String)
         Dim oQuery As cBancoDados.TQuery
 
         Try
@@ -233,7 +233,7 @@ Partial Public Class frmPrincipal
             fazBackup()
 
             If cBancoDados.TDatabase.oTransacao IsNot Nothing Then cBancoDados.TDatabase.oTransacao = Nothing
-            cBancoDados.TDatabase.StartTransacton()
+            cBancoDados.TDatabase.StartTransaction()
 
             ' Maximum is 6, and the value jumps from 4 to 6 once the XML is written, because the
             ' fourth query sets no step of its own.
@@ -342,7 +342,7 @@ Partial Public Class frmPrincipal
     ''' <summary>
     ''' A False from gera covers both a pending export file and an error during closing.
     ''' </summary>
-    Private Sub Button8_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEncerrar.Click
+    Private Sub btnEncerrar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEncerrar.Click
         Try
 
             If Main.Msg.msgConfirma("Deseja encerrar Coleta?", True) Then
@@ -385,11 +385,11 @@ Partial Public Class frmPrincipal
 
     End Sub
 
-    Private Sub Button7_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBackup.Click
+    Private Sub btnBackup_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBackup.Click
         Main.Forms.AbreFormModal("frmBackup")
     End Sub
 
-    Private Sub Button9_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDescarga.Click
+    Private Sub btnDescarga_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDescarga.Click
         Dim sw As System.IO.StreamWriter = Nothing
         Try
             Dim oQuery As New cBancoDados.TQuery
@@ -559,17 +559,17 @@ Partial Public Class frmPrincipal
         End If
     End Function
 
-    Private Sub Button7_Click_2(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button7.Click
+    Private Sub Button7_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button7.Click
         Me.TabControl1.SelectedIndex = 1
     End Sub
 
-    Private Sub Button9_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Main.Forms.AbreFormModal("frmEscola")
         sqlEscola()
         sqlTurma()
     End Sub
 
-    Private Sub Button8_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         Main.Forms.AbreFormModal("frmTurma")
         sqlTurma()
     End Sub
@@ -591,7 +591,7 @@ Partial Public Class frmPrincipal
 
             nInt = -1
 
-            oQuery = queryPratoOcasiao
+            oQuery = queryAdicao
             With oQuery
                 .SQL_Clear()
                 .SQL_Add(" SELECT DISTINCT AD.ID, AD.NOME FROM T_ALIMENTO A, T_ALIMENTO_ADICAO ALIAD, T_ADICAO AD " & _
@@ -645,7 +645,7 @@ Partial Public Class frmPrincipal
         Try
             nInt = -1
 
-            oQuery = queryPratoOcasiao2
+            oQuery = queryAdicao2
             With oQuery
                 .SQL_Clear()
                 .SQL_Add(" SELECT DISTINCT AD.ID, AD.NOME FROM T_ALIMENTO A, T_ALIMENTO_ADICAO ALIAD, T_ADICAO AD " & _
@@ -675,7 +675,7 @@ Partial Public Class frmPrincipal
         Try
             nInt = -1
 
-            oQuery = queryPratoOcasiao3
+            oQuery = queryAdicao3
             With oQuery
                 .SQL_Clear()
                 .SQL_Add(" SELECT DISTINCT AD.ID, AD.NOME FROM T_ALIMENTO A, T_ALIMENTO_ADICAO ALIAD, T_ADICAO AD " & _

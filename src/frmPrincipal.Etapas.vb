@@ -50,159 +50,159 @@ Partial Public Class frmPrincipal
 
             ' With no current student there is nothing to load, and the form stays cleared.
             If mFiltro.NumeroAlunoAtual <> "" Then
-                Dim queryUF As New cBancoDados.TQuery
-                queryUF.SQL_Clear()
-                queryUF.SQL_Add(" SELECT UTILIZA_FREQUENTEMENTE, UTILIZA, HABITO, UTILIZOU_1, UTILIZOU_2, UTILIZOU_3, UTILIZOU_4, UTILIZOU_5, UTILIZOU_6, UTILIZOU_7, UTILIZOU_8, FAZ_DIETA, DIETA_PARA_1, DIETA_PARA_2, DIETA_PARA_3, DIETA_PARA_4, DIETA_PARA_5, DIETA_PARA_6 FROM T_ALIMENTACAO WHERE ENTREVISTADO_ID = ")
-                queryUF.SQL_Add(mFiltro.NumeroAlunoAtual)
-                queryUF.Open()
+                Dim queryUtilizaFrequente As New cBancoDados.TQuery
+                queryUtilizaFrequente.SQL_Clear()
+                queryUtilizaFrequente.SQL_Add(" SELECT UTILIZA_FREQUENTEMENTE, UTILIZA, HABITO, UTILIZOU_1, UTILIZOU_2, UTILIZOU_3, UTILIZOU_4, UTILIZOU_5, UTILIZOU_6, UTILIZOU_7, UTILIZOU_8, FAZ_DIETA, DIETA_PARA_1, DIETA_PARA_2, DIETA_PARA_3, DIETA_PARA_4, DIETA_PARA_5, DIETA_PARA_6 FROM T_ALIMENTACAO WHERE ENTREVISTADO_ID = ")
+                queryUtilizaFrequente.SQL_Add(mFiltro.NumeroAlunoAtual)
+                queryUtilizaFrequente.Open()
 
                 ' Only the first row returned for this student is read. A student with no rows
                 ' keeps all options cleared.
-                If queryUF.IsEmpty = False Then
+                If queryUtilizaFrequente.IsEmpty = False Then
                     ' Codes 1 to 4 map to rb0 to rb3, so the stored code is one more than the
                     ' digit in the control name.
-                    If queryUF.FieldByName("UTILIZA_FREQUENTEMENTE").AsString = "1" Then
+                    If queryUtilizaFrequente.FieldByName("UTILIZA_FREQUENTEMENTE").AsString = "1" Then
                         rb0.Checked = True
-                    ElseIf queryUF.FieldByName("UTILIZA_FREQUENTEMENTE").AsString = "2" Then
+                    ElseIf queryUtilizaFrequente.FieldByName("UTILIZA_FREQUENTEMENTE").AsString = "2" Then
                         rb1.Checked = True
-                    ElseIf queryUF.FieldByName("UTILIZA_FREQUENTEMENTE").AsString = "3" Then
+                    ElseIf queryUtilizaFrequente.FieldByName("UTILIZA_FREQUENTEMENTE").AsString = "3" Then
                         rb2.Checked = True
-                    ElseIf queryUF.FieldByName("UTILIZA_FREQUENTEMENTE").AsString = "4" Then
+                    ElseIf queryUtilizaFrequente.FieldByName("UTILIZA_FREQUENTEMENTE").AsString = "4" Then
                         rb3.Checked = True
                     End If
                 End If
 
 
-                If queryUF.IsEmpty = False Then
+                If queryUtilizaFrequente.IsEmpty = False Then
                     ' In every yes/no pair below, code "1" checks the rb0_ control and "2" checks
                     ' the rb1_ control. Any other value, including empty, leaves both unchecked.
-                    If queryUF.FieldByName("HABITO").AsString = "1" Then
+                    If queryUtilizaFrequente.FieldByName("HABITO").AsString = "1" Then
                         rb0_2.Checked = True
-                    ElseIf queryUF.FieldByName("HABITO").AsString = "2" Then
+                    ElseIf queryUtilizaFrequente.FieldByName("HABITO").AsString = "2" Then
                         rb1_2.Checked = True
                     End If
                 End If
 
-                If queryUF.IsEmpty = False Then
-                    If queryUF.FieldByName("UTILIZOU_1").AsString = "1" Then
+                If queryUtilizaFrequente.IsEmpty = False Then
+                    If queryUtilizaFrequente.FieldByName("UTILIZOU_1").AsString = "1" Then
                         rb0_3_G1.Checked = True
-                    ElseIf queryUF.FieldByName("UTILIZOU_1").AsString = "2" Then
+                    ElseIf queryUtilizaFrequente.FieldByName("UTILIZOU_1").AsString = "2" Then
                         rb1_3_G1.Checked = True
                     End If
                 End If
 
-                If queryUF.IsEmpty = False Then
-                    If queryUF.FieldByName("UTILIZOU_2").AsString = "1" Then
+                If queryUtilizaFrequente.IsEmpty = False Then
+                    If queryUtilizaFrequente.FieldByName("UTILIZOU_2").AsString = "1" Then
                         rb0_3_G2.Checked = True
-                    ElseIf queryUF.FieldByName("UTILIZOU_2").AsString = "2" Then
+                    ElseIf queryUtilizaFrequente.FieldByName("UTILIZOU_2").AsString = "2" Then
                         rb1_3_G2.Checked = True
                     End If
                 End If
 
-                If queryUF.IsEmpty = False Then
-                    If queryUF.FieldByName("UTILIZOU_3").AsString = "1" Then
+                If queryUtilizaFrequente.IsEmpty = False Then
+                    If queryUtilizaFrequente.FieldByName("UTILIZOU_3").AsString = "1" Then
                         rb0_3_G3.Checked = True
-                    ElseIf queryUF.FieldByName("UTILIZOU_3").AsString = "2" Then
+                    ElseIf queryUtilizaFrequente.FieldByName("UTILIZOU_3").AsString = "2" Then
                         rb1_3_G3.Checked = True
                     End If
                 End If
 
-                If queryUF.IsEmpty = False Then
-                    If queryUF.FieldByName("UTILIZOU_4").AsString = "1" Then
+                If queryUtilizaFrequente.IsEmpty = False Then
+                    If queryUtilizaFrequente.FieldByName("UTILIZOU_4").AsString = "1" Then
                         rb0_3_G4.Checked = True
-                    ElseIf queryUF.FieldByName("UTILIZOU_4").AsString = "2" Then
+                    ElseIf queryUtilizaFrequente.FieldByName("UTILIZOU_4").AsString = "2" Then
                         rb1_3_G4.Checked = True
                     End If
                 End If
 
-                If queryUF.IsEmpty = False Then
-                    If queryUF.FieldByName("UTILIZOU_5").AsString = "1" Then
+                If queryUtilizaFrequente.IsEmpty = False Then
+                    If queryUtilizaFrequente.FieldByName("UTILIZOU_5").AsString = "1" Then
                         rb0_3_G5.Checked = True
-                    ElseIf queryUF.FieldByName("UTILIZOU_5").AsString = "2" Then
+                    ElseIf queryUtilizaFrequente.FieldByName("UTILIZOU_5").AsString = "2" Then
                         rb1_3_G5.Checked = True
                     End If
                 End If
 
-                If queryUF.IsEmpty = False Then
-                    If queryUF.FieldByName("UTILIZOU_6").AsString = "1" Then
+                If queryUtilizaFrequente.IsEmpty = False Then
+                    If queryUtilizaFrequente.FieldByName("UTILIZOU_6").AsString = "1" Then
                         rb0_3_G6.Checked = True
-                    ElseIf queryUF.FieldByName("UTILIZOU_6").AsString = "2" Then
+                    ElseIf queryUtilizaFrequente.FieldByName("UTILIZOU_6").AsString = "2" Then
                         rb1_3_G6.Checked = True
                     End If
                 End If
 
-                If queryUF.IsEmpty = False Then
-                    If queryUF.FieldByName("UTILIZOU_7").AsString = "1" Then
+                If queryUtilizaFrequente.IsEmpty = False Then
+                    If queryUtilizaFrequente.FieldByName("UTILIZOU_7").AsString = "1" Then
                         rb0_3_G7.Checked = True
-                    ElseIf queryUF.FieldByName("UTILIZOU_7").AsString = "2" Then
+                    ElseIf queryUtilizaFrequente.FieldByName("UTILIZOU_7").AsString = "2" Then
                         rb1_3_G7.Checked = True
                     End If
                 End If
 
-                If queryUF.IsEmpty = False Then
-                    If queryUF.FieldByName("UTILIZOU_8").AsString = "1" Then
+                If queryUtilizaFrequente.IsEmpty = False Then
+                    If queryUtilizaFrequente.FieldByName("UTILIZOU_8").AsString = "1" Then
                         rb0_3_G8.Checked = True
-                    ElseIf queryUF.FieldByName("UTILIZOU_8").AsString = "2" Then
+                    ElseIf queryUtilizaFrequente.FieldByName("UTILIZOU_8").AsString = "2" Then
                         rb1_3_G8.Checked = True
                     End If
                 End If
-                If queryUF.IsEmpty = False Then
-                    If queryUF.FieldByName("FAZ_DIETA").AsString = "1" Then
+                If queryUtilizaFrequente.IsEmpty = False Then
+                    If queryUtilizaFrequente.FieldByName("FAZ_DIETA").AsString = "1" Then
                         rb0_4.Checked = True
-                    ElseIf queryUF.FieldByName("FAZ_DIETA").AsString = "2" Then
+                    ElseIf queryUtilizaFrequente.FieldByName("FAZ_DIETA").AsString = "2" Then
                         rb1_4.Checked = True
                     End If
                 End If
 
 
-                If queryUF.IsEmpty = False Then
-                    If queryUF.FieldByName("DIETA_PARA_1").AsString = "1" Then
+                If queryUtilizaFrequente.IsEmpty = False Then
+                    If queryUtilizaFrequente.FieldByName("DIETA_PARA_1").AsString = "1" Then
                         rb0_5_G1.Checked = True
-                    ElseIf queryUF.FieldByName("DIETA_PARA_1").AsString = "2" Then
+                    ElseIf queryUtilizaFrequente.FieldByName("DIETA_PARA_1").AsString = "2" Then
                         rb1_5_G1.Checked = True
                     End If
                 End If
 
-                If queryUF.IsEmpty = False Then
-                    If queryUF.FieldByName("DIETA_PARA_2").AsString = "1" Then
+                If queryUtilizaFrequente.IsEmpty = False Then
+                    If queryUtilizaFrequente.FieldByName("DIETA_PARA_2").AsString = "1" Then
                         rb0_5_G2.Checked = True
-                    ElseIf queryUF.FieldByName("DIETA_PARA_2").AsString = "2" Then
+                    ElseIf queryUtilizaFrequente.FieldByName("DIETA_PARA_2").AsString = "2" Then
                         rb1_5_G2.Checked = True
                     End If
                 End If
 
-                If queryUF.IsEmpty = False Then
-                    If queryUF.FieldByName("DIETA_PARA_3").AsString = "1" Then
+                If queryUtilizaFrequente.IsEmpty = False Then
+                    If queryUtilizaFrequente.FieldByName("DIETA_PARA_3").AsString = "1" Then
                         rb0_5_G3.Checked = True
-                    ElseIf queryUF.FieldByName("DIETA_PARA_3").AsString = "2" Then
+                    ElseIf queryUtilizaFrequente.FieldByName("DIETA_PARA_3").AsString = "2" Then
                         rb1_5_G3.Checked = True
                     End If
                 End If
 
-                If queryUF.IsEmpty = False Then
-                    If queryUF.FieldByName("DIETA_PARA_4").AsString = "1" Then
+                If queryUtilizaFrequente.IsEmpty = False Then
+                    If queryUtilizaFrequente.FieldByName("DIETA_PARA_4").AsString = "1" Then
                         rb0_5_G4.Checked = True
-                    ElseIf queryUF.FieldByName("DIETA_PARA_4").AsString = "2" Then
+                    ElseIf queryUtilizaFrequente.FieldByName("DIETA_PARA_4").AsString = "2" Then
                         rb1_5_G4.Checked = True
                     End If
                 End If
 
-                If queryUF.IsEmpty = False Then
-                    If queryUF.FieldByName("DIETA_PARA_5").AsString = "1" Then
+                If queryUtilizaFrequente.IsEmpty = False Then
+                    If queryUtilizaFrequente.FieldByName("DIETA_PARA_5").AsString = "1" Then
                         rb0_5_G5.Checked = True
-                    ElseIf queryUF.FieldByName("DIETA_PARA_5").AsString = "2" Then
+                    ElseIf queryUtilizaFrequente.FieldByName("DIETA_PARA_5").AsString = "2" Then
                         rb1_5_G5.Checked = True
                     End If
                 End If
 
-                If queryUF.IsEmpty = False Then
-                    If queryUF.FieldByName("DIETA_PARA_6").AsString = "1" Then
+                If queryUtilizaFrequente.IsEmpty = False Then
+                    If queryUtilizaFrequente.FieldByName("DIETA_PARA_6").AsString = "1" Then
                         rb0_5_G6.Checked = True
-                    ElseIf queryUF.FieldByName("DIETA_PARA_6").AsString = "2" Then
+                    ElseIf queryUtilizaFrequente.FieldByName("DIETA_PARA_6").AsString = "2" Then
                         rb1_5_G6.Checked = True
                     End If
                 End If
-                queryUF = Nothing
+                queryUtilizaFrequente = Nothing
 
 
             End If
@@ -233,7 +233,7 @@ Partial Public Class frmPrincipal
         Button6.Visible = True
     End Sub
 
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSair.Click
+    Private Sub btnSair_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSair.Click
         Me.Close()
     End Sub
 
@@ -386,17 +386,17 @@ Partial Public Class frmPrincipal
             ElseIf TabControl1.SelectedIndex = 4 Then
                 btnSair.Visible = True
                 btnEntrevistador.Visible = True
-                Dim query_PreencheGridAlunosColetados As New cBancoDados.TQuery
-                With query_PreencheGridAlunosColetados
+                Dim queryAlunosColetados As New cBancoDados.TQuery
+                With queryAlunosColetados
 
                     .SQL_Clear()
                     ' DISTINCT makes the count one per student, however many foods each student
                     ' has. For example, 3 foods for student 7 and 2 for student 9 give 2.
                     .SQL_Add(" SELECT distinct ENTREVISTADO_ID FROM T_ALIMENTACAO ")
                     .Open()
-                    If Not query_PreencheGridAlunosColetados.IsEmpty Then
+                    If Not queryAlunosColetados.IsEmpty Then
                         ' An empty result shows "0".
-                        lblAlunosColetados.Text = CStr(query_PreencheGridAlunosColetados.RecordCount)
+                        lblAlunosColetados.Text = CStr(queryAlunosColetados.RecordCount)
                     Else
                         lblAlunosColetados.Text = "0"
                     End If
@@ -505,17 +505,17 @@ Partial Public Class frmPrincipal
 
     Public Sub PreencheGridAlimentos()
         Try
-            Dim sqlPreecheGridAlimento As String
+            Dim sqlPreencheGridAlimento As String
             ' Filtering starts at 3 characters. Shorter text lists every food.
             If txtAlimentacao.Text.Length > 2 Then
                 ' Single quotes are doubled so the typed text stays inside the SQL literal. For
                 ' example, d'agua becomes d''agua.
-                sqlPreecheGridAlimento = " SELECT ID, NOME FROM T_ALIMENTO  WHERE NOME LIKE '%" & Replace(txtAlimentacao.Text, "'", "''") & "%'"
+                sqlPreencheGridAlimento = " SELECT ID, NOME FROM T_ALIMENTO  WHERE NOME LIKE '%" & Replace(txtAlimentacao.Text, "'", "''") & "%'"
             Else
-                sqlPreecheGridAlimento = " SELECT ID, NOME FROM T_ALIMENTO "
+                sqlPreencheGridAlimento = " SELECT ID, NOME FROM T_ALIMENTO "
             End If
 
-            sqlAliemto(sqlPreecheGridAlimento)
+            sqlAlimento(sqlPreencheGridAlimento)
 
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -524,10 +524,10 @@ Partial Public Class frmPrincipal
 
     Public Sub PreencheGridAlimentosAdicionados()
         Try
-            Dim sqlPreecheGridAlimentoAdicionado As String
+            Dim sqlPreencheGridAlimentoAdicionado As String
             ' Only rows whose ALIMENTO_ID exists appear in the grid; the outer join keeps a row whose
             ' PREPARACAO_ID has no match, such as 0, with no preparation name.
-            sqlPreecheGridAlimentoAdicionado = " SELECT A.ID, AL.NOME ALIMENTO, P.NOME PREPARACAO, A.HORA, " & _
+            sqlPreencheGridAlimentoAdicionado = " SELECT A.ID, AL.NOME ALIMENTO, P.NOME PREPARACAO, A.HORA, " & _
                                             "CASE A.LOCAL_ID " & _
                                                 "WHEN 1 THEN 'NA RUA' " & _
                                                 "WHEN 2 THEN  'EM CASA' " & _
@@ -538,8 +538,8 @@ Partial Public Class frmPrincipal
                                             " AND ENTREVISTADO_ID = '" & Replace(mFiltro.NumeroAlunoAtual, "'", "''") & "'"
             ' btnSalvaAlimento selects the last grid row after saving, so it relies on this order
             ' by A.ID.
-            sqlPreecheGridAlimentoAdicionado &= " ORDER BY A.ID "
-            DataGridViewAlimentosAdicionados.DataSource = cBancoDados.ExecutaSQLRetornaDSstr(sqlPreecheGridAlimentoAdicionado).Tables(0)
+            sqlPreencheGridAlimentoAdicionado &= " ORDER BY A.ID "
+            DataGridViewAlimentosAdicionados.DataSource = cBancoDados.ExecutaSQLRetornaDSstr(sqlPreencheGridAlimentoAdicionado).Tables(0)
 
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -582,7 +582,7 @@ Partial Public Class frmPrincipal
                 DoInsertAlimento()
                 ' The insert runs in a transaction. Any exception in this handler triggers the
                 ' Rollback below and a generic error message.
-                cBancoDados.TDatabase.StartTransacton()
+                cBancoDados.TDatabase.StartTransaction()
                 pQueryInsert.ExecSQL()
                 cBancoDados.TDatabase.Commit()
                 RecordatorioAbandonado = False

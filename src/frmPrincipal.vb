@@ -30,8 +30,8 @@ Partial Public Class frmPrincipal
     Friend WithEvents txtQuantidade As System.Windows.Forms.TextBox
     Friend WithEvents Label23 As System.Windows.Forms.Label
     Friend WithEvents Label24 As System.Windows.Forms.Label
-    Friend WithEvents rbNaoRecodatorio As System.Windows.Forms.RadioButton
-    Friend WithEvents rbSimRecodatorio As System.Windows.Forms.RadioButton
+    Friend WithEvents rbNaoRecordatorio As System.Windows.Forms.RadioButton
+    Friend WithEvents rbSimRecordatorio As System.Windows.Forms.RadioButton
     Friend WithEvents Label26 As System.Windows.Forms.Label
     Friend WithEvents DateTimePicker1 As System.Windows.Forms.DateTimePicker
     Friend WithEvents Label25 As System.Windows.Forms.Label

@@ -99,7 +99,7 @@ Public Class frmTurma
         If gridOpcao.RowCount > 0 Then
             Me.lblNumero.Text = gridOpcao.CurrentRow.Cells("ID_TURMA").Value
             Me.txtNome.Text = gridOpcao.CurrentRow.Cells("NOME_TURMA").Value
-            LocaliszarNaCOMBODescricao3(CInt(gridOpcao.CurrentRow.Cells("ID_ESCOLA").Value), cmbEscola)
+            LocalizarNaComboDescricao3(CInt(gridOpcao.CurrentRow.Cells("ID_ESCOLA").Value), cmbEscola)
         End If
     End Sub
 
@@ -165,7 +165,7 @@ Public Class frmTurma
 #End Region
 
 #Region " DoDataFill "
-    Protected Overrides Sub PreecherSQL()
+    Protected Overrides Sub PreencherSQL()
         Try
 
             Dim nSQL As String

@@ -4,7 +4,7 @@ Module mBackup
     ''' Used alone, these backslash-prefixed paths resolve to the root of the current drive.
     ''' </summary>
     Public mcaminho As String = "\DBRecordatorio.sdf" ' nome da base original
-    Public mcaminholOG As String = "\Backup\DBRecordatorio_log.LDF"
+    Public mcaminhoLog As String = "\Backup\DBRecordatorio_log.LDF"
     Public Databases As String = "\DBRecordatorio.sdf"
     Public DatabaseOld As String = "\Backup\DBRecordatorio.old"
     Public PastaBackup As String = "\backup\"

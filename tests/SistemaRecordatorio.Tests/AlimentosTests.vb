@@ -85,13 +85,13 @@ Public Class AlimentosTests
                     p.cmbAdicao.SelectedIndex = 1
                     p.txtQuantidade.Text = "2"
                     p.DateTimePicker1.Value = ontem
-                    p.rbSimRecodatorio.Checked = True
+                    p.rbSimRecordatorio.Checked = True
                     p.btnSalvaAlimento.PerformClick()
                     Assert.Equal("", p.txtAlimentacao.Text)
                     Escolhe(p, "LEITE")
                     Assert.Equal({False, False, False, False}, Adicoes(p))
                     p.rb3.Checked = False
-                    p.rbNaoRecodatorio.Checked = True
+                    p.rbNaoRecordatorio.Checked = True
                     p.btnSalvaAlimento.PerformClick()
                     Assert.Equal("LEITE INTEGRAL", p.txtAlimentacao.Text)
                     p.cmbUnidade.SelectedIndex = 1
