@@ -22,30 +22,28 @@ Public Class cFormsCollection
         ' The name must match a class in SistemaRecordatorio with a public parameterless
         ' constructor; otherwise GetType returns Nothing and CreateInstance throws.
         Dim newForm As Type = Type.GetType("SistemaRecordatorio." & varNameForm)
-        Dim frm As Object
-        frm = Activator.CreateInstance(newForm)
+        Dim frm As Windows.Forms.Form = Activator.CreateInstance(newForm)
 
         Add(frm)
 
         ' Reset before ShowDialog, which blocks until the window closes.
         Windows.Forms.Cursor.Current = Cursors.Default
-        CType(frm, Windows.Forms.Form).ShowDialog()
+        frm.ShowDialog()
 
         ' Runs only after the dialog closes; ShowDialog forms are not disposed on close, hence the
         ' explicit Dispose.
         Remove(frm)
-        CType(frm, Windows.Forms.Form).Dispose()
+        frm.Dispose()
     End Sub
 
     Public Function AbreForm(ByVal varNameForm As String) As Windows.Forms.Form
         Dim newForm As Type = Type.GetType("SistemaRecordatorio." & varNameForm)
-        Dim frm As Object
-        frm = Activator.CreateInstance(newForm)
+        Dim frm As Windows.Forms.Form = Activator.CreateInstance(newForm)
 
         Add(frm)
 
         ' Show returns at once, so this form stays registered.
-        CType(frm, Windows.Forms.Form).Show()
+        frm.Show()
 
         Return frm
 

@@ -76,14 +76,14 @@ Public Class cPesquisa
 
     End Sub
     Private Sub criacaoTextBox(ByVal ntop As Integer, ByVal nLeft As Integer, ByVal nHeight As Integer, ByVal nWidth As Integer, ByVal ni As Integer)
-        If fopcao(ni).GetHashCode() = eOpcao.Data.GetHashCode Or fopcao(ni).GetHashCode() = eOpcao.Hora.GetHashCode Then
+        If fopcao(ni) = eOpcao.Data Or fopcao(ni) = eOpcao.Hora Then
             myDateTimePicker = New DateTimePicker
             AddHandler myDateTimePicker.ValueChanged, AddressOf myDateTimePicker_ValueChanged
             umForm.pnlPesquisa.Controls.Add(myDateTimePicker)
             With myDateTimePicker
                 .Left = nLeft
                 .Top = ntop
-                If fopcao(ni).GetHashCode() = eOpcao.Data.GetHashCode Then
+                If fopcao(ni) = eOpcao.Data Then
                     .Format = DateTimePickerFormat.Short
                 Else
                     .Format = DateTimePickerFormat.Time
@@ -96,7 +96,7 @@ Public Class cPesquisa
                 .Font = New Font("Microsoft Sans Serif", 12, FontStyle.Bold, GraphicsUnit.Point, CType(0, Byte))
             End With
         Else
-            If fopcao(ni).GetHashCode() = eOpcao.Combo.GetHashCode() Then
+            If fopcao(ni) = eOpcao.Combo Then
                 AddHandler CType(fComboxOpcao(ni), System.Windows.Forms.ComboBox).TextChanged, AddressOf mycomboboxOpcao_TextChanged
                 umForm.pnlPesquisa.Controls.Add(CType(fComboxOpcao(ni), System.Windows.Forms.ComboBox))
                 With CType(fComboxOpcao(ni), System.Windows.Forms.ComboBox)
@@ -181,7 +181,7 @@ Public Class cPesquisa
             oTextBox.LeftTextBox = 310
         End If
         oTextBox.HeightTextBox = 20
-        oTextBox.WidthTextBox = ftamanho(ni).GetHashCode()
+        oTextBox.WidthTextBox = ftamanho(ni)
         criacaoPanel(nlado)
         criacaoLabel(fTop, oLabel.LeftLabel, oLabel.HeightLabel, oLabel.WidthLabel, fdescricaoCampo(ni).ToString)
         criacaoComboBox(fTop, oComboBox.LeftComboBox, oComboBox.HeightComboBox, oComboBox.WidthComboBox, ni)
@@ -253,7 +253,7 @@ Public Class cPesquisa
 
     Private Function valorFiltroSql(ByVal i As Integer) As String
         Dim valor As String = fvalorFiltro(i).ToString
-        If fopcao(i).GetHashCode() = eOpcao.Inteiro.GetHashCode() Or fopcao(i).GetHashCode() = eOpcao.numero.GetHashCode() Then
+        If fopcao(i) = eOpcao.Inteiro Or fopcao(i) = eOpcao.numero Then
             Dim numero As Decimal
             If Decimal.TryParse(valor.Trim().Replace(",", "."), Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, numero) Then
                 Return numero.ToString(Globalization.CultureInfo.InvariantCulture)
@@ -267,9 +267,7 @@ Public Class cPesquisa
 
     End Sub
     Public Sub AdicionaCampos(ByVal ndescricao As String, ByVal nCampo As String, ByVal nTamanho As Integer, ByVal nOpcao As eOpcao, ByVal nVisivel As Boolean, ByVal nVisivelPesquisa As Boolean, ByVal nLado As Boolean)
-        Dim vlinha As Integer = 0
-        vlinha = 0
-        vlinha = fdescricaoCampo.Count
+        Dim vlinha As Integer = fdescricaoCampo.Count
         fdescricaoCampo.Add(ndescricao)
         fcampo.Add(nCampo)
         ftamanho.Add(nTamanho)
@@ -284,9 +282,7 @@ Public Class cPesquisa
         fvalorFiltroFim.Add(" ")
     End Sub
     Public Sub AdicionaCampos(ByVal ndescricao As String, ByVal nCampo As String, ByVal nTamanho As Integer, ByVal nOpcao As eOpcao, ByVal nVisivel As Boolean, ByVal nVisivelPesquisa As Boolean, ByRef ncomboboxopcao As System.Windows.Forms.ComboBox, ByVal nlado As Boolean)
-        Dim vlinha As Integer = 0
-        vlinha = 0
-        vlinha = fdescricaoCampo.Count
+        Dim vlinha As Integer = fdescricaoCampo.Count
         fdescricaoCampo.Add(ndescricao)
         fcampo.Add(nCampo)
         ftamanho.Add(nTamanho)
@@ -323,8 +319,7 @@ Public Class cPesquisa
 
     End Sub
     Public Sub mycombobox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim valueCombo As ComboBox = Nothing
-        valueCombo = DirectCast(sender, ComboBox)
+        Dim valueCombo As ComboBox = DirectCast(sender, ComboBox)
         ' Typed text selects no item: it counts as the blank first item, so no filter is made.
         Dim opcao As cIndiceDescricao = CType(If(valueCombo.SelectedItem, valueCombo.Items(0)), cIndiceDescricao)
         fvalorFiltroIni(Convert.ToInt16(valueCombo.Tag)) = opcao.ValorIni
@@ -334,16 +329,14 @@ Public Class cPesquisa
         Try
 
 
-            Dim valueCombo As ComboBox = Nothing
-            valueCombo = DirectCast(sender, ComboBox)
+            Dim valueCombo As ComboBox = DirectCast(sender, ComboBox)
             fvalorFiltro(Convert.ToInt16(valueCombo.Tag)) = CType(valueCombo.SelectedItem, cNumeroDescricao).numero
         Catch ex As Exception
 
         End Try
     End Sub
     Public Sub myDateTimePicker_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim valueCombo As DateTimePicker = Nothing
-        valueCombo = DirectCast(sender, DateTimePicker)
+        Dim valueCombo As DateTimePicker = DirectCast(sender, DateTimePicker)
         valueCombo.Width = 150
         If valueCombo.Format = DateTimePickerFormat.Time Then
             fvalorFiltro(Convert.ToInt16(valueCombo.Tag)) = valueCombo.Value.ToString("HH:mm:ss")
@@ -353,8 +346,7 @@ Public Class cPesquisa
 
     End Sub
     Public Sub myTextBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim valueCombo As TextBox = Nothing
-        valueCombo = DirectCast(sender, TextBox)
+        Dim valueCombo As TextBox = DirectCast(sender, TextBox)
         fvalorFiltro(Convert.ToInt16(valueCombo.Tag)) = valueCombo.Text
 
     End Sub

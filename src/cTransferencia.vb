@@ -8,9 +8,7 @@ Public Class cTransferencia
     Private Shared NoCnn As SqlConnection
     Private fSQL As New ArrayList
     Public Sub New()
-        fArquivos = Nothing
         fArquivos = New ArrayList
-        fSQL = Nothing
         fSQL = New ArrayList
     End Sub
     Default Public Property pArquivos(ByVal i As Integer) As String
@@ -52,8 +50,6 @@ Public Class cTransferencia
     Public Shared Function ExecutaSQLRetornaDSstr(ByVal strSQL As String) As DataSet
 
         Try
-            Dim PathFullName As String = Path.GetDirectoryName([Assembly].GetExecutingAssembly().GetModules()(0).FullyQualifiedName) & "\"
-            Dim DB As String = PathFullName & DatabaseName
             Dim NoDs As New DataSet
             Dim NoDa As SqlDataAdapter
             NoDa = New SqlDataAdapter(strSQL, cBancoDados.ConnectionString)
@@ -75,8 +71,8 @@ Public Class cTransferencia
     Private Shared Sub ExecutaUpdateSQLsemErro(ByRef oCmd As SqlCommand, ByVal PblnAcusaErro As Boolean, ByVal PstrMensagemDeDuplicidade As String)
         Try
             oCmd.Connection = NoCnn
-            Dim i As Int16
-            i = CType(oCmd.ExecuteNonQuery(), Int16)
+            oCmd.ExecuteNonQuery()
+
             oCmd.Parameters.Clear()
             oCmd.Dispose()
         Catch e As SqlException

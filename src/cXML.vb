@@ -325,16 +325,14 @@ Public Class cXML
     ''' </summary>
     Private Sub VerificaCriaColuna(ByRef dsAux As DataSet, ByVal strColuna As String)
         Try
-            Dim oColuna As DataColumn
             Dim i As Integer = 0
-            Dim add As Boolean = False
             For i = 0 To dsAux.Tables(0).Columns.Count - 1
                 If dsAux.Tables(0).Columns(i).Caption = strColuna Then
-                    add = True
                     Exit Sub
                 End If
             Next
-            oColuna = dsAux.Tables(0).Columns.Add(strColuna, GetType(String))
+            dsAux.Tables(0).Columns.Add(strColuna, GetType(String))
+
         Catch ex As SqlClient.SqlException
             Throw ex
         Catch ex As Exception
@@ -348,8 +346,7 @@ Public Class cXML
     Private Shared Function ExecutaUpdateSQLsemErro(ByRef oCmd As SqlClient.SqlCommand, ByVal PblnAcusaErro As Boolean, ByVal PstrMensagemDeDuplicidade As String) As Boolean
         Try
             oCmd.Connection = NoCnn
-            Dim piCountColunas As Short
-            piCountColunas = CShort(oCmd.ExecuteNonQuery())
+            oCmd.ExecuteNonQuery()
             ' The parameters are cleared here only when execution succeeds; the caller disposes the
             ' command either way.
             oCmd.Parameters.Clear()

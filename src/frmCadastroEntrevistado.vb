@@ -1,6 +1,6 @@
 Imports cBancoDados
 ''' <summary>
-''' J16: register of the interviewees, the pupils of T_ALUNO whose number every record carries
+''' Register of the interviewees, the pupils of T_ALUNO whose number every record carries
 ''' (ENTREVISTADO_ID). Opened by btnEntrevistador of frmPrincipal.
 ''' </summary>
 Public Class frmCadastroEntrevistado
@@ -126,7 +126,7 @@ Public Class frmCadastroEntrevistado
 
                 .Parameters_Clear()
                 If Me.acao = eAcao.INSERIR Then
-                    .Parameter_Add("@ID_ALUNO", CInt(nFunc.GeraId("T_ALUNO", "ID_ALUNO", "")))
+                    .Parameter_Add("@ID_ALUNO", nFunc.GeraId("T_ALUNO", "ID_ALUNO", ""))
                 Else
                     .Parameter_Add("@ID_ALUNO", CInt(Me.lblNumero.Text))
                 End If

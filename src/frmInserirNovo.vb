@@ -94,13 +94,11 @@ Public Class frmInserirNovo
     ''' </summary>
     Public Sub myCheck_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
-            Dim vTag As String = "1"
             For vObj As Integer = 0 To pnlMedida.Controls.Count - 1
                 If TypeOf (pnlMedida.Controls(vObj)) Is TextBox Then
                     If DirectCast(pnlMedida.Controls(vObj), TextBox).Tag = DirectCast(sender, CheckBox).Tag Then
                         DirectCast(pnlMedida.Controls(vObj), TextBox).Enabled = False
                         DirectCast(pnlMedida.Controls(vObj), TextBox).BackColor = Color.Gainsboro
-                        vTag = DirectCast(pnlMedida.Controls(vObj), TextBox).Text
                     End If
                 End If
             Next
@@ -139,12 +137,12 @@ Public Class frmInserirNovo
                     vGrupo = .FieldByName("GRUPO").AsString
                     criacaoCheck(fTop, fLeft, fHeight, fwidth, vGrupo + " - " + vText, vId, False)
                     .Next()
-                    fTop += 16
+                    fTop += fHeight
                     ' Columns hold 27 boxes spaced 16 pixels apart, so the 28th box goes to top 1,
                     ' left 201. ORDER BY GRUPO keeps each colour group together.
                     If vContador Mod 27 = 0 Then
                         fTop = 1
-                        fLeft = fLeft + 200
+                        fLeft = fLeft + fwidth
                     End If
                 End While
             End With
@@ -179,11 +177,11 @@ Public Class frmInserirNovo
                     End If
                     criacaoCheckPreparo(fTop, fLeft, fHeight, fwidth, vID_Final + " - " + vText, vId, False)
                     .Next()
-                    fTop += 16
+                    fTop += fHeight
                     ' Preparation columns hold 5 boxes each.
                     If vContador Mod 5 = 0 Then
                         fTop = 1
-                        fLeft = fLeft + 200
+                        fLeft = fLeft + fwidth
                     End If
                 End While
             End With
@@ -208,7 +206,7 @@ Public Class frmInserirNovo
 
     Private Sub cb1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cb4.CheckedChanged, cb8.CheckedChanged, cb7.CheckedChanged, cb6.CheckedChanged, cb5.CheckedChanged, cb10.CheckedChanged, cb11.CheckedChanged, cb12.CheckedChanged, cb2.CheckedChanged, cb3.CheckedChanged, cb9.CheckedChanged, cb1.CheckedChanged
         Try
-            Dim vTag As String = "1", vId As Integer, vGrupo As String
+            Dim vId As Integer, vGrupo As String
             For vObj As Integer = 0 To pnlMedida.Controls.Count - 1
                 If TypeOf (pnlMedida.Controls(vObj)) Is CheckBox Then
                     ' Group boxes carry Tags "01" to "12" and "99", so the group prefix of each
@@ -281,9 +279,7 @@ Public Class frmInserirNovo
         End Try
     End Sub
     Public Sub insereAlimentoTipounidade(pTag As String)
-        Dim vFuncao As TFuncoes
         Try
-            vFuncao = New TFuncoes
             With fQueryInsereTipoUnidade
                 .SQL_Clear()
                 .SQL_Add(" INSERT INTO T_ALIMENTO_TIPOUNIDADE (ALIMENTO_ID, TIPO_UNIDADE_ID) VALUES (@ALIMENTO_ID, @TIPO_UNIDADE_ID)")
@@ -297,10 +293,9 @@ Public Class frmInserirNovo
         End Try
     End Sub
     Public Sub insereAlimentoPreparacao(pTag As String)
-        Dim vFuncao As TFuncoes
         Try
-            vFuncao = New TFuncoes
             With fQueryInserePreparacao
+
                 .SQL_Clear()
                 .SQL_Add(" INSERT INTO T_ALIMENTO_PREPARACAO (ALIMENTO_ID, PREPARACAO_ID) VALUES (@ALIMENTO_ID, @PREPARACAO_ID)")
                 .Parameters_Clear()

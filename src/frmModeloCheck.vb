@@ -96,10 +96,9 @@ Public Class frmModeloCheck
         pnlAssociacao.Controls.Add(myTextBox)
 
 
-        ' The value box sits 210 px right of the checkbox, matching the default fwidth. For
-        ' example, nLeft 1 puts it at 211, and with width 27 it ends at 238, inside the 289 px
-        ' panel.
-        myTextBox.Left = nLeft + 210
+        ' The value box sits fwidth (210 px) right of the checkbox. For example, nLeft 1 puts it
+        ' at 211, and with width 27 it ends at 238, inside the 289 px panel.
+        myTextBox.Left = nLeft + fwidth
         myTextBox.Top = ntop
         myTextBox.Width = 27
         myTextBox.Text = "1"
@@ -128,7 +127,8 @@ Public Class frmModeloCheck
         pnlAssociacao.Controls.Add(myTextBox)
 
 
-        myTextBox.Left = nLeft + 210
+        myTextBox.Left = nLeft + fwidth
+
         myTextBox.Top = ntop
         myTextBox.Width = 27
         myTextBox.Text = nvalor

@@ -166,13 +166,13 @@ Public Class frmModeloConsulta
         End If
     End Sub
     Private Sub Avancar()
-        Dim vEditResultado As Object
+        Dim vEditResultado As frmModeloResultado = Main.Forms.TransformaNameEmForm(fNameFormResultado.Name)
         Dim DataSourceAnt As Int32
-        vEditResultado = Main.Forms.TransformaNameEmForm(fNameFormResultado.Name)
-        CType(vEditResultado, frmModeloResultado).pQueryAux = pQuery
+        vEditResultado.pQueryAux = pQuery
         If pQuery.RecNo >= 0 Then
             If Valida() Then
-                Main.Forms.AbreForm(CType(vEditResultado, frmModeloResultado))
+                Main.Forms.AbreForm(vEditResultado)
+
                 ' Remembers the position before Refresh reloads the data, so the same row can be
                 ' selected again after rebinding.
                 DataSourceAnt = pQuery.RecNo

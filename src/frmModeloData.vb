@@ -53,58 +53,58 @@ Public Class frmModeloData
             If TypeOf Me.Controls(pdia) Is Button Then
                 ' Only the 42 grid cells carry a Tag. Buttons without one compare equal to 0 and
                 ' keep their text.
-                If CType(Me.Controls(pdia), Button).Tag <> 0 Then
-                    CType(Me.Controls(pdia), Button).Text = ""
-                    CType(Me.Controls(pdia), Button).BackColor = Color.PaleTurquoise
-                    CType(Me.Controls(pdia), Button).Enabled = False
+                If Me.Controls(pdia).Tag <> 0 Then
+                    Me.Controls(pdia).Text = ""
+                    Me.Controls(pdia).BackColor = Color.PaleTurquoise
+                    Me.Controls(pdia).Enabled = False
                     ' The cell whose Tag is semana + 1 holds the 1st. With the 1st on a Wednesday
                     ' (3), Tag 4 shows 1 and Tag 34 shows 31.
-                    If (CType(Me.Controls(pdia), Button).Tag - 1) = semana Then
-                        CType(Me.Controls(pdia), Button).Text = Convert.ToString(Convert.ToInt16(CType(Me.Controls(pdia), Button).Tag) - semana)
-                        If RespostaLocate(CType(Me.Controls(pdia), Button).Text) Then
-                            CType(Me.Controls(pdia), Button).ForeColor = Color.Red
-                            CType(Me.Controls(pdia), Button).BackColor = Color.White
-                            CType(Me.Controls(pdia), Button).Enabled = True
-                            CType(Me.Controls(pdia), Button).Font = New Font("Tahoma", 10, FontStyle.Bold)
+                    If (Me.Controls(pdia).Tag - 1) = semana Then
+                        Me.Controls(pdia).Text = Convert.ToString(Convert.ToInt16(Me.Controls(pdia).Tag) - semana)
+                        If RespostaLocate(Me.Controls(pdia).Text) Then
+                            Me.Controls(pdia).ForeColor = Color.Red
+                            Me.Controls(pdia).BackColor = Color.White
+                            Me.Controls(pdia).Enabled = True
+                            Me.Controls(pdia).Font = New Font("Tahoma", 10, FontStyle.Bold)
                         Else
-                            CType(Me.Controls(pdia), Button).ForeColor = Color.Black
-                            CType(Me.Controls(pdia), Button).BackColor = Color.PaleTurquoise
-                            CType(Me.Controls(pdia), Button).Enabled = False
-                            CType(Me.Controls(pdia), Button).Font = New Font("Tahoma", 10, FontStyle.Bold)
+                            Me.Controls(pdia).ForeColor = Color.Black
+                            Me.Controls(pdia).BackColor = Color.PaleTurquoise
+                            Me.Controls(pdia).Enabled = False
+                            Me.Controls(pdia).Font = New Font("Tahoma", 10, FontStyle.Bold)
                         End If
                     Else
-                        If (CType(Me.Controls(pdia), Button).Tag - 1) > semana Then
-                            Dim diatexto As Integer = Convert.ToString(Convert.ToInt16(CType(Me.Controls(pdia), Button).Tag) - semana)
+                        If (Me.Controls(pdia).Tag - 1) > semana Then
+                            Dim diatexto As Integer = Convert.ToString(Convert.ToInt16(Me.Controls(pdia).Tag) - semana)
                             ' Cells past the last day stay blank and disabled from the reset
                             ' above.
                             If diatexto <= ultimodia Then
-                                CType(Me.Controls(pdia), Button).Text = diatexto
-                                If RespostaLocate(CType(Me.Controls(pdia), Button).Text) Then
-                                    CType(Me.Controls(pdia), Button).ForeColor = Color.Red
-                                    CType(Me.Controls(pdia), Button).Enabled = True
-                                    CType(Me.Controls(pdia), Button).BackColor = Color.White
-                                    CType(Me.Controls(pdia), Button).Font = New Font("Tahoma", 10, FontStyle.Bold)
+                                Me.Controls(pdia).Text = diatexto
+                                If RespostaLocate(Me.Controls(pdia).Text) Then
+                                    Me.Controls(pdia).ForeColor = Color.Red
+                                    Me.Controls(pdia).Enabled = True
+                                    Me.Controls(pdia).BackColor = Color.White
+                                    Me.Controls(pdia).Font = New Font("Tahoma", 10, FontStyle.Bold)
                                 Else
-                                    CType(Me.Controls(pdia), Button).ForeColor = Color.Black
-                                    CType(Me.Controls(pdia), Button).Enabled = False
-                                    CType(Me.Controls(pdia), Button).BackColor = Color.PaleTurquoise
-                                    CType(Me.Controls(pdia), Button).Font = New Font("Tahoma", 10, FontStyle.Bold)
+                                    Me.Controls(pdia).ForeColor = Color.Black
+                                    Me.Controls(pdia).Enabled = False
+                                    Me.Controls(pdia).BackColor = Color.PaleTurquoise
+                                    Me.Controls(pdia).Font = New Font("Tahoma", 10, FontStyle.Bold)
                                 End If
                                 If diatexto = ultimodia Then
                                     ' Tag Mod 7 is the weekday of the day after the last day,
                                     ' which is the weekday of next month's 1st. For example, a
                                     ' last day at Tag 34 (Friday) gives 6 (Saturday), and a last
                                     ' day in the Saturday column gives 0.
-                                    diaSemanaPro = Convert.ToString(Convert.ToInt16(CType(Me.Controls(pdia), Button).Tag) Mod 7)
+                                    diaSemanaPro = Convert.ToString(Convert.ToInt16(Me.Controls(pdia).Tag) Mod 7)
                                 End If
                             End If
                         End If
                     End If
                 End If
-                If CType(Me.Controls(pdia), Button).Text = "1" Then
+                If Me.Controls(pdia).Text = "1" Then
                     ' MesAnterior depends on this value, so it must come from the month currently
                     ' drawn.
-                    diaSemanaAnt = Convert.ToString(Convert.ToInt16(CType(Me.Controls(pdia), Button).Tag))
+                    diaSemanaAnt = Convert.ToString(Convert.ToInt16(Me.Controls(pdia).Tag))
                 End If
             End If
         Next
@@ -132,7 +132,7 @@ Public Class frmModeloData
         Dim pcount As Integer
         For pcount = 0 To Me.Controls.Count - 1
             If TypeOf Me.Controls(pcount) Is CheckBox Then
-                If CType(Me.Controls(pcount), CheckBox).Enabled = False Then
+                If Me.Controls(pcount).Enabled = False Then
                     Return True
                 End If
             End If

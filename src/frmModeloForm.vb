@@ -202,25 +202,22 @@ Public Class frmModeloForm
     'retirar no ok
     Private Sub BotaoOK_Click(ByVal sender As Object, ByVal e As EventArgs)
         ' Removes every control tagged "M", so one OK closes all open help and date panels.
-        Dim Tot, I As Integer
-        Tot = Me.Controls.Count
-        I = 0
+        Dim I As Integer = 0
         ' The live count is read on each pass: disposing the panel moves focus off its OK button,
         ' and the LostFocus run of this routine may already have removed the other tagged control.
         While I < Me.Controls.Count
             If TypeOf Me.Controls(I) Is Panel Then
-                If CType(Me.Controls(I), Panel).Tag = "M" Then
-                    CType(Me.Controls(I), Panel).Dispose()
+                If Me.Controls(I).Tag = "M" Then
+                    Me.Controls(I).Dispose()
                     ' Disposing takes the control out of Me.Controls and shifts the next one into
-                    ' index I. Stepping both back keeps that control from being skipped.
-                    Tot = Tot - 1
+                    ' index I. Stepping back keeps that control from being skipped.
                     I = I - 1
                 End If
             ElseIf TypeOf Me.Controls(I) Is Button Then
-                If CType(Me.Controls(I), Button).Tag = "M" Then
-                    CType(Me.Controls(I), Button).Dispose()
-                    Tot = Tot - 1
+                If Me.Controls(I).Tag = "M" Then
+                    Me.Controls(I).Dispose()
                     I = I - 1
+
                 End If
             End If
             I = I + 1

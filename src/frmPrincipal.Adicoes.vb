@@ -23,7 +23,6 @@ Partial Public Class frmPrincipal
     Private Sub PreencheAdicao4(ByVal nID As Integer)
         ' Any failure shows a message and returns, leaving the combo as far as it had been filled.
         Try
-            Dim iAux As Integer = -1
             With Me.queryAdicao4
                 .SQL_Clear()
                 ' DISTINCT collapses duplicate food/add-in links into one entry. The join with
@@ -41,7 +40,6 @@ Partial Public Class frmPrincipal
                 ' Stops at end of data or on an empty result. With no rows, SelectedIndex is never
                 ' set here, so after Clear the combo has no selection.
                 While (Not .Eof) And (Not .IsEmpty)
-                    iAux = iAux + 1
                     Me.cmbAdicao4.Items.Add(New cNumeroDescricao(.FieldByName("ID").AsString, .FieldByName("NOME").AsString))
                     ' Re-selecting index 0 on every row keeps the blank entry selected after
                     ' loading.
@@ -61,7 +59,6 @@ Partial Public Class frmPrincipal
     ''' </summary>
     Private Sub PreencheAdicao5(ByVal nID As Integer)
         Try
-            Dim iAux As Integer = -1
             With Me.queryAdicao5
                 .SQL_Clear()
                 .SQL_Add(" SELECT DISTINCT AD.ID, AD.NOME FROM T_ALIMENTO A, T_ALIMENTO_ADICAO ALIAD, T_ADICAO AD " & _
@@ -73,7 +70,6 @@ Partial Public Class frmPrincipal
                 Me.cmbAdicao5.Items.Clear()
                 Me.cmbAdicao5.Items.Add(New cNumeroDescricao("0", " "))
                 While (Not .Eof) And (Not .IsEmpty)
-                    iAux = iAux + 1
                     Me.cmbAdicao5.Items.Add(New cNumeroDescricao(.FieldByName("ID").AsString, .FieldByName("NOME").AsString))
                     Me.cmbAdicao5.SelectedIndex = 0
                     .Next()
@@ -91,7 +87,6 @@ Partial Public Class frmPrincipal
     ''' </summary>
     Private Sub PreencheUnidade(ByVal nID As Integer)
         Try
-            Dim iAux As Integer
             With Me.queryPratoUnidade
                 .SQL_Clear()
                 ' Unlike the add-in queries there is no DISTINCT, so a unit linked twice to the
@@ -112,7 +107,6 @@ Partial Public Class frmPrincipal
                 Me.cmbUnidade.SelectedIndex = 0
 
                 While (Not .Eof) And (Not .IsEmpty)
-                    iAux = iAux + 1
                     Me.cmbUnidade.Items.Add(New cNumeroDescricao3(.FieldByName("ID").AsString, _
                                                                   .FieldByName("NOME").AsString, _
                                                                   .FieldByName("GRUPO").AsString))

@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
 Imports System.Data.SqlServerCe
-Imports System.Text.RegularExpressions '#########  ## importar regex
+Imports System.Text.RegularExpressions
 
 Partial Public Class frmPrincipal
     Inherits frmModeloForm
@@ -38,28 +38,29 @@ Partial Public Class frmPrincipal
                 Try '#### se der erro eu apenas mando msg e dou rollback
                     '#### deleta alimento sem preparação
                     .SQL_Clear()
-                    .SQL_Add(" DELETE FROM T_ALIMENTO WHERE ID =@ID ") ' ##### ok
+                    .SQL_Add(" DELETE FROM T_ALIMENTO WHERE ID =@ID ")
                     .Parameters_Clear()
                     .Parameter_Add("@ID", codAlimento)
                     .ExecSQL()
 
                     '#### Deleta qualquer alimentação feita a partir do ALIMENTO_ID que foi passado
                     .SQL_Clear()
-                    .SQL_Add(" DELETE FROM T_ALIMENTACAO WHERE ALIMENTO_ID =@ALIMENTO_ID ") '##### o nome do campo ok
+                    .SQL_Add(" DELETE FROM T_ALIMENTACAO WHERE ALIMENTO_ID =@ALIMENTO_ID ")
                     .Parameters_Clear()
                     .Parameter_Add("@ALIMENTO_ID", codAlimento)
                     .ExecSQL()
 
                     '#### Deleta um alimento associado a sua preparação e sua tipo_unidade
                     .SQL_Clear()
-                    .SQL_Add(" DELETE FROM T_ALIMENTO_PREPARACAO WHERE ALIMENTO_ID =@ALIMENTO_ID ") '##### o nome do campo ok
+                    .SQL_Add(" DELETE FROM T_ALIMENTO_PREPARACAO WHERE ALIMENTO_ID =@ALIMENTO_ID ")
                     .Parameters_Clear()
                     .Parameter_Add("@ALIMENTO_ID", codAlimento)
                     .ExecSQL()
 
                     '#### deleta todos os tipos de Unidades
                     .SQL_Clear()
-                    .SQL_Add(" DELETE FROM T_ALIMENTO_TIPOUNIDADE WHERE ALIMENTO_ID =@ALIMENTO_ID ") '##### o nome do campo ok
+                    .SQL_Add(" DELETE FROM T_ALIMENTO_TIPOUNIDADE WHERE ALIMENTO_ID =@ALIMENTO_ID ")
+
                     .Parameters_Clear()
                     .Parameter_Add("@ALIMENTO_ID", codAlimento)
                     .ExecSQL()
@@ -218,7 +219,6 @@ Partial Public Class frmPrincipal
     Public Function gera() As Boolean
         Try
 
-            mXML.appPathCompleto = ""
             mXML.appPathCompleto = mXML.appPath & "\Descarga\"
             ' A dsRecordatorio.XML still in Descarga would be overwritten, so closing is refused
             ' until that file is gone.
@@ -307,8 +307,7 @@ Partial Public Class frmPrincipal
     ''' </summary>
     Public Function geraDataset(ByVal SQL As String, ByVal NomeTabela As String) As DataSet
         Try
-            Dim dsT As New DataSet
-            dsT = cBancoDados.ExecutaSQLRetornaDSstr(SQL)
+            Dim dsT As DataSet = cBancoDados.ExecutaSQLRetornaDSstr(SQL)
             dsT.Tables(0).TableName = NomeTabela
 
             '######################### Bloco de união de tabelas ################
@@ -346,7 +345,7 @@ Partial Public Class frmPrincipal
         Try
 
             If Main.Msg.msgConfirma("Deseja encerrar Coleta?", True) Then
-20:             If gera() Then
+                If gera() Then
                     Main.Msg.msgInformation("Encerramento da coleta realizado com sucesso!")
                 Else
                     Main.Msg.msgInformation("Encerramento NÃO realizado!")
@@ -360,22 +359,14 @@ Partial Public Class frmPrincipal
 
     End Sub
 
-    ''' <summary>
-    ''' Type.GetType with a bare type name searches only the calling assembly and mscorlib. If it
-    ''' returns Nothing, CreateInstance throws and only the error message is shown.
-    ''' </summary>
     Public Sub fazBackup()
 
-        Dim objInstancia As Object
         Try
-            Dim NomeClasse As String = "SistemaRecordatorio.frmBackup"
-            Dim TipoClasse As Type = Type.GetType(NomeClasse)
-
-            objInstancia = Activator.CreateInstance(TipoClasse) 'cria uma instancia de um form
-            CType(objInstancia, frmBackup).Show()
-            CType(objInstancia, frmBackup).Backup(True)
-            CType(objInstancia, frmBackup).Atualizar()
-            CType(objInstancia, frmBackup).Dispose()
+            Dim objInstancia As New frmBackup
+            objInstancia.Show()
+            objInstancia.Backup(True)
+            objInstancia.Atualizar()
+            objInstancia.Dispose()
             Me.Refresh()
 
         Catch ex As Exception
@@ -500,7 +491,6 @@ Partial Public Class frmPrincipal
     ''' </summary>
     Private Function Transmitir_Data_Set() As Boolean
         Dim dsTransmitido As New DataSet()
-        Dim okRecebido As Boolean = False
         Try
             dsTransmitido.ReadXml(cBancoDados.DiretorioAplicacao & "\Descarga\dsRecordatorio.xml", XmlReadMode.ReadSchema)
             If dsTransmitido.Tables.Count = 0 Then
@@ -509,9 +499,7 @@ Partial Public Class frmPrincipal
             End If
 
             Dim Reco As New cNumeroDescricao
-            okRecebido = Reco.Atualiza_Recordatorio(dsTransmitido)
-
-            Return okRecebido
+            Return Reco.Atualiza_Recordatorio(dsTransmitido)
 
         Catch ex As Exception
             ExibirMensagem("Erro na leitura, transmissão ou atualização do dataset:" & System.Environment.NewLine & ex.Message, 1)
@@ -536,9 +524,8 @@ Partial Public Class frmPrincipal
     ''' Returns True when the name resolves through DNS. That does not show the host answers.
     ''' </summary>
     Private Function CheckInternetConnection() As Boolean
-        Dim hostEntry As System.Net.IPHostEntry
         Try
-            hostEntry = System.Net.Dns.GetHostEntry("www.google.com")
+            System.Net.Dns.GetHostEntry("www.google.com")
             Return True
         Catch
             Return False
@@ -580,19 +567,13 @@ Partial Public Class frmPrincipal
     ''' below.
     ''' </summary>
     Private Sub PreencheAdicao(ByVal nID As Integer)
-        Dim oQuery As cBancoDados.TQuery
-        Dim nInt As Integer
-
         Try
             cmbAdicao5.Enabled = True
             cmbAdicao4.Enabled = True
             cmbAdicao3.Enabled = True
             cmbAdicao2.Enabled = True
 
-            nInt = -1
-
-            oQuery = queryAdicao
-            With oQuery
+            With queryAdicao
                 .SQL_Clear()
                 .SQL_Add(" SELECT DISTINCT AD.ID, AD.NOME FROM T_ALIMENTO A, T_ALIMENTO_ADICAO ALIAD, T_ADICAO AD " & _
                          " WHERE A.ID = ALIAD.ALIMENTO_ID AND  AD.ID = ALIAD.ADICAO_ID AND  ALIAD.ALIMENTO_ID  = ")
@@ -627,7 +608,6 @@ Partial Public Class frmPrincipal
                     ElseIf .Dados.Count < 5 Then
                         cmbAdicao5.Enabled = False
                     End If
-                    nInt += 1
                     Me.cmbAdicao.Items.Add(New cNumeroDescricao(.FieldByName("ID").AsString, .FieldByName("NOME").AsString))
                     Me.cmbAdicao.SelectedIndex = 0
                     .Next()
@@ -639,14 +619,8 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub PreencheAdicao2(ByVal nID As Integer)
-        Dim oQuery As cBancoDados.TQuery
-        Dim nInt As Integer
-
         Try
-            nInt = -1
-
-            oQuery = queryAdicao2
-            With oQuery
+            With queryAdicao2
                 .SQL_Clear()
                 .SQL_Add(" SELECT DISTINCT AD.ID, AD.NOME FROM T_ALIMENTO A, T_ALIMENTO_ADICAO ALIAD, T_ADICAO AD " & _
                          " WHERE A.ID = ALIAD.ALIMENTO_ID AND  AD.ID = ALIAD.ADICAO_ID AND  ALIAD.ALIMENTO_ID  = ")
@@ -657,7 +631,6 @@ Partial Public Class frmPrincipal
                 Me.cmbAdicao2.Items.Clear()
                 Me.cmbAdicao2.Items.Add(New cNumeroDescricao("0", " "))
                 Do While Not .Eof And Not .IsEmpty
-                    nInt += 1
                     Me.cmbAdicao2.Items.Add(New cNumeroDescricao(.FieldByName("ID").AsString, .FieldByName("NOME").AsString))
                     Me.cmbAdicao2.SelectedIndex = 0
                     .Next()
@@ -669,14 +642,8 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub PreencheAdicao3(ByVal nID As Integer)
-        Dim oQuery As cBancoDados.TQuery
-        Dim nInt As Integer
-
         Try
-            nInt = -1
-
-            oQuery = queryAdicao3
-            With oQuery
+            With queryAdicao3
                 .SQL_Clear()
                 .SQL_Add(" SELECT DISTINCT AD.ID, AD.NOME FROM T_ALIMENTO A, T_ALIMENTO_ADICAO ALIAD, T_ADICAO AD " & _
                          " WHERE A.ID = ALIAD.ALIMENTO_ID AND  AD.ID = ALIAD.ADICAO_ID AND  ALIAD.ALIMENTO_ID  = ")
@@ -687,7 +654,6 @@ Partial Public Class frmPrincipal
                 Me.cmbAdicao3.Items.Clear()
                 Me.cmbAdicao3.Items.Add(New cNumeroDescricao("0", " "))
                 Do While Not .Eof And Not .IsEmpty
-                    nInt += 1
                     Me.cmbAdicao3.Items.Add(New cNumeroDescricao(.FieldByName("ID").AsString, .FieldByName("NOME").AsString))
                     Me.cmbAdicao3.SelectedIndex = 0
                     .Next()

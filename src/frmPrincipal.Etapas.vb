@@ -260,11 +260,11 @@ Partial Public Class frmPrincipal
             ' it is left alone. For example, Tag "3" is shown only on tab 3.
             For Q = 0 To Me.Controls.Count - 1
                 If (TypeOf Me.Controls(Q) Is System.Windows.Forms.Button) Then
-                    If CType(Me.Controls(Q), System.Windows.Forms.Button).Tag <> "" Then
-                        If CType(Me.Controls(Q), System.Windows.Forms.Button).Tag = TabControl1.SelectedIndex Then
-                            CType(Me.Controls(Q), System.Windows.Forms.Button).Visible = True
+                    If Me.Controls(Q).Tag <> "" Then
+                        If Me.Controls(Q).Tag = TabControl1.SelectedIndex Then
+                            Me.Controls(Q).Visible = True
                         Else
-                            CType(Me.Controls(Q), System.Windows.Forms.Button).Visible = False
+                            Me.Controls(Q).Visible = False
 
                         End If
                     End If
@@ -321,11 +321,11 @@ Partial Public Class frmPrincipal
             Dim Q As Integer
             For Q = 0 To Me.Controls.Count - 1
                 If (TypeOf Me.Controls(Q) Is System.Windows.Forms.Button) Then
-                    If CType(Me.Controls(Q), System.Windows.Forms.Button).Tag <> "" Then
-                        If CType(Me.Controls(Q), System.Windows.Forms.Button).Tag = TabControl1.SelectedIndex Then
-                            CType(Me.Controls(Q), System.Windows.Forms.Button).Visible = True
+                    If Me.Controls(Q).Tag <> "" Then
+                        If Me.Controls(Q).Tag = TabControl1.SelectedIndex Then
+                            Me.Controls(Q).Visible = True
                         Else
-                            CType(Me.Controls(Q), System.Windows.Forms.Button).Visible = False
+                            Me.Controls(Q).Visible = False
 
                         End If
                     End If

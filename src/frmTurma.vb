@@ -124,14 +124,6 @@ Public Class frmTurma
         nPesquisa.pColunas = "T_TURMA.ID_ESCOLA"
         nPesquisa.pColunas = "T_ESCOLAS.NOME_ESCOLA"
 
-        '==============================================================================
-        'CONSULTAS COMBO
-        '==============================================================================
-        Dim queryMunic As New TQuery
-        Dim queryUF As New TQuery
-        Dim queryBairro As New TQuery
-
-
         '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         'DESCRIÇÃO DOS CAMPOS para a PESQUISA
         '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
@@ -218,7 +210,7 @@ Public Class frmTurma
                 ' Only a new record gets a fresh id from GeraId; otherwise the number already
                 ' shown in lblNumero is passed as @ID_TURMA.
                 If Me.acao = eAcao.INSERIR Then
-                    .Parameter_Add("@ID_TURMA", CInt(nFunc.GeraId("T_TURMA", "ID_TURMA", "")))
+                    .Parameter_Add("@ID_TURMA", nFunc.GeraId("T_TURMA", "ID_TURMA", ""))
                 Else
                     .Parameter_Add("@ID_TURMA", Me.lblNumero.Text)
                 End If

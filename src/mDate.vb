@@ -6,8 +6,7 @@ Module mDate
     ''' </summary>
     Public Function ddmmyyyy(ByVal data)
         Dim i
-        Dim contador, x
-        Dim result
+        Dim x
         Try
 
             ddmmyyyy = ""
@@ -52,8 +51,7 @@ Module mDate
     Public Function aaaammdd(ByVal data)
 
         Dim i
-        Dim contador, x
-        Dim result
+        Dim x
 
         ' Same padding in year-first order, e.g. 5 March 2024 gives "2024/03/05".
         aaaammdd = ""
