@@ -1,5 +1,5 @@
 ''' <summary>
-''' J5–J8: recording foods on tab 2 of the main window, adding a food that is not in the base
+''' Recording foods on tab 2 of the main window, adding a food that is not in the base
 ''' (frmInserirNovo), deleting such a food, and deleting recorded foods from the grid; each
 ''' through Main.main as a user runs it.
 ''' </summary>
@@ -53,7 +53,7 @@ Public Class AlimentosTests
 
     ''' <summary>The rows of a query, each with its columns joined by "|".</summary>
     ''' <summary>
-    ''' J5: picking a food fills its lists (additions 2–5 enabled by the number of additions), and
+    ''' Picking a food fills its lists (additions 2–5 enabled by the number of additions), and
     ''' what is set is saved and listed; a food with no unit is refused until one is chosen. The
     ''' answers are coded as DoInsertAlimento does: question 5 unanswered (4 is "não") as 2,
     ''' frequency 4 for rb3 and for none, atypical day Sim 1 / Não 2.
@@ -113,7 +113,7 @@ Public Class AlimentosTests
     End Sub
 
     ''' <summary>
-    ''' J6: a typed name that matches nothing opens frmInserirNovo, which lists the seeded units in
+    ''' A typed name that matches nothing opens frmInserirNovo, which lists the seeded units in
     ''' their group's colour and the preparations (0 and 5 left out, 999 shown as 99), asks for a
     ''' preparation and then a unit, ticks a group's units from its box (cb10 is group 99), and
     ''' saves the food as new (CODALIMENTO 1) with its links.
@@ -159,7 +159,7 @@ Public Class AlimentosTests
         Assert.Equal({"1", "2", "3"}, Roteiro.Tabela("SELECT TIPO_UNIDADE_ID FROM T_ALIMENTO_TIPOUNIDADE WHERE ALIMENTO_ID = @p0 ORDER BY 1", 15))
     End Sub
 
-    ''' <summary>J6 when a unit link can't be written (its table is away): the food is not kept and the failure is told.</summary>
+    ''' <summary>Adding a new food when a unit link can't be written (its table is away): the food is not kept and the failure is told.</summary>
     <Fact>
     Public Sub Alimento_fora_da_base_cuja_ligacao_falha_nao_fica_gravado()
         Roteiro.Executa("ALTER TABLE T_ALIMENTO_TIPOUNIDADE RENAME TO T_FORA")
@@ -180,7 +180,7 @@ Public Class AlimentosTests
     End Sub
 
     ''' <summary>
-    ''' J7: only a food added as new (CODALIMENTO 1) shows btnExcluirAlimentonovo; deleting it takes
+    ''' Only a food added as new (CODALIMENTO 1) shows btnExcluirAlimentonovo; deleting it takes
     ''' its records of every pupil and its links, and leaves the other records. While one of the
     ''' four deletes fails (its table is away) the delete is refused and nothing is taken.
     ''' </summary>
@@ -218,7 +218,7 @@ Public Class AlimentosTests
     End Sub
 
     ''' <summary>
-    ''' J8 and the rule of J11 on it: a recorded food is deleted from grid column 0 only when
+    ''' A recorded food is deleted from grid column 0 only when
     ''' confirmed; going back to the pupils is refused while the grid has foods, allowed once it is
     ''' empty, and refused again once a food is recorded. A food chosen before the deletes is still
     ''' the one saved.

@@ -5,7 +5,7 @@ Public Class BackupTests
     End Sub
 
     ''' <summary>
-    ''' J15: from the main window's btnBackup, two backups in a row, each a copy of the database,
+    ''' From the main window's btnBackup, two backups in a row, each a copy of the database,
     ''' the second beside the first and listed above it.
     ''' </summary>
     <Fact>

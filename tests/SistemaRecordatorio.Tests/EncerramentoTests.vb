@@ -1,5 +1,5 @@
 ''' <summary>
-''' J10 review (tab 3), J12 pupils collected, J13 closing and J14 CSV export (tab 4), each run
+''' The review (tab 3), the pupils collected, closing and the CSV export (tab 4), each run
 ''' from frmPrincipal as Main.main opens it.
 ''' </summary>
 Public Class EncerramentoTests
@@ -17,7 +17,7 @@ Public Class EncerramentoTests
     End Function
 
     ''' <summary>
-    ''' J10: pupil 1 chosen on tab 1 and reviewed; a food with no preparation (0, which this base
+    ''' Pupil 1 chosen on tab 1 and reviewed; a food with no preparation (0, which this base
     ''' has no row for) is listed and leaves the recall incomplete until it is deleted from the review grid.
     ''' </summary>
     <Fact>
@@ -54,7 +54,7 @@ Public Class EncerramentoTests
     End Sub
 
     ''' <summary>
-    ''' J12 counts every pupil in T_ALIMENTACAO; J14 writes a record whose preparation has no row
+    ''' The count takes every pupil in T_ALIMENTACAO; the CSV export writes a record whose preparation has no row
     ''' with that name empty and turns a comma inside a value into a period.
     ''' </summary>
     <Fact>
@@ -98,7 +98,7 @@ Public Class EncerramentoTests
     End Function
 
     ''' <summary>
-    ''' J13: the close backs up, exports the four tables with their schema and empties T_ALIMENTACAO;
+    ''' The close backs up, exports the four tables with their schema and empties T_ALIMENTACAO;
     ''' while the export is still there a close is refused and keeps the new records; once it is
     ''' gone (sent to the server), the next close exports just those.
     ''' </summary>
@@ -136,7 +136,7 @@ Public Class EncerramentoTests
     End Sub
 
     ''' <summary>
-    ''' J13 when the export can't be written (a file stands where the Descarga folder goes): the
+    ''' Closing when the export can't be written (a file stands where the Descarga folder goes): the
     ''' close fails and keeps the records, and what is done afterwards, a new record and a close,
     ''' is still in the database when the program is started again.
     ''' </summary>
@@ -164,7 +164,7 @@ Public Class EncerramentoTests
         Assert.Empty(Roteiro.Tabela("SELECT ID FROM T_ALIMENTACAO"))
     End Sub
 
-    ''' <summary>J13 when an export query fails (its table is away): the close is refused, writes nothing and keeps the records.</summary>
+    ''' <summary>Closing when an export query fails (its table is away): the close is refused, writes nothing and keeps the records.</summary>
     <Fact>
     Public Sub Encerrar_com_consulta_que_falha_nao_grava_nem_apaga()
         Roteiro.Registra(1, 1, 12, 1, 1)

@@ -1,5 +1,5 @@
 ''' <summary>
-''' J16: the register of pupils (interviewees), frmCadastroEntrevistado on frmCadastro, opened as
+''' The register of pupils (interviewees), frmCadastroEntrevistado on frmCadastro, opened as
 ''' btnEntrevistador opens it. A step that opens a modal window checks its results after the
 ''' click returns.
 ''' </summary>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' J9: a recorded food changed in frmMedida, opened from the review grid of frmPrincipal as a user
+''' A recorded food changed in frmMedida, opened from the review grid of frmPrincipal as a user
 ''' clicks its second column.
 ''' </summary>
 Public Class MedidaTests

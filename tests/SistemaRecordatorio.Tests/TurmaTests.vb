@@ -1,5 +1,5 @@
 ''' <summary>
-''' J17: the class register (frmTurma on frmCadastro), opened as Button8 opens it.
+''' The class register (frmTurma on frmCadastro), opened as Button8 opens it.
 ''' A step that opens a modal window checks its results after the click returns.
 ''' </summary>
 Public Class TurmaTests
