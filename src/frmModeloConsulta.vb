@@ -167,7 +167,7 @@ Public Class frmModeloConsulta
     End Sub
     Private Sub Avancar()
         Dim vEditResultado As frmModeloResultado = Main.Forms.TransformaNameEmForm(fNameFormResultado.Name)
-        Dim DataSourceAnt As Int32
+        Dim PosicaoAnterior As Int32
         vEditResultado.pQueryAux = pQuery
         If pQuery.RecNo >= 0 Then
             If Valida() Then
@@ -175,11 +175,11 @@ Public Class frmModeloConsulta
 
                 ' Remembers the position before Refresh reloads the data, so the same row can be
                 ' selected again after rebinding.
-                DataSourceAnt = pQuery.RecNo
+                PosicaoAnterior = pQuery.RecNo
                 pQuery.Refresh()
                 DataGridConsulta.DataSource = pQuery.Dados
-                If DataSourceAnt >= 0 Then
-                    DataGridConsulta.CurrentRowIndex = DataSourceAnt
+                If PosicaoAnterior >= 0 Then
+                    DataGridConsulta.CurrentRowIndex = PosicaoAnterior
                     PreencherDescricao()
                 End If
                 RetornaaoForm()

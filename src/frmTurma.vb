@@ -24,7 +24,7 @@ Public Class frmTurma
             Main.Msg.msgErro("carregaSQLs!")
         End Try
     End Sub
-    Private Sub frmCadastroAgenda_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmTurma_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
             ' True only while the first load runs; it stays True, with the error shown, if FazerGrid
             ' or CarregaSQLS throws.
@@ -93,7 +93,7 @@ Public Class frmTurma
     '========================================================================================================
     '===============================================================================================================
 
-#Region " frmCadastroAlimentos_AtualizarCampos "
+#Region " frmCadastro_AtualizarCampos "
     Protected Overrides Sub AtualizarCampos()
         ' CurrentRow is only read when the grid has rows.
         If gridOpcao.RowCount > 0 Then
@@ -156,7 +156,7 @@ Public Class frmTurma
     End Sub
 #End Region
 
-#Region " DoDataFill "
+#Region " frmCadastro_PreencherSQL "
     Protected Overrides Sub PreencherSQL()
         Try
 
@@ -191,7 +191,7 @@ Public Class frmTurma
     End Sub
 #End Region
 
-#Region " frmCadastroAlimentos_DoInsert "
+#Region " frmCadastro_DoInsert "
     Protected Overrides Sub DoInsert(ByVal ncodTransacao As String)
 
         Try
@@ -228,7 +228,7 @@ Public Class frmTurma
     End Sub
 #End Region
 
-#Region " frmCadastroAlimento_BeforeInsert "
+#Region " frmCadastro_BeforeInsert "
     Public Overrides Function BeforeInsert() As Boolean
 
         ' If anything throws, the empty Catch falls through and the function returns the Boolean
@@ -258,7 +258,7 @@ Public Class frmTurma
     End Function
 #End Region
 
-#Region " frmCadastroAlimento_BeforeUpdate "
+#Region " frmCadastro_BeforeUpdate "
     Public Overrides Function BeforeUpdate() As Boolean
 
         If txtNome.Text = "" Then
@@ -304,7 +304,7 @@ Public Class frmTurma
     End Sub
 #End Region
 
-#Region " frmCadastroTabela_DoDelete "
+#Region " frmCadastro_DoDelete "
     Protected Overrides Sub DoDelete()
 
         Try
@@ -385,7 +385,7 @@ Public Class frmTurma
     End Sub
 #End Region
 
-    Private Sub frmCadastroUF_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmTurma_Load_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Me.FazerGrid()
         Me.nPesquisa = New cPesquisa
