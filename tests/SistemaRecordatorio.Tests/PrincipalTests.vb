@@ -139,6 +139,7 @@ Public Class PrincipalTests
                     p.btnProximo.PerformClick()
                     p.Button7.PerformClick()
                     Assert.Equal(1, p.TabControl1.SelectedIndex)
+                    Assert.Equal({"Button2", "btnAnterior", "btnProximo"}, Visiveis(p))
                     p.Close()
                 End Sub)
         r.Executar(AddressOf Main.main)
